@@ -27,7 +27,7 @@ Partial Public Class frmLabelTasks
 
 	Public WithEvents txtRSPrice As System.Windows.Forms.TextBox
 #End Region
-    Dim objListTable As DataTable = New DataTable("ObjectListTable")
+    Public objListTable As DataTable = New DataTable("ObjectListTable")
     Dim iObjRef As Int64 = 0
     Dim iRegRef As Int64 = 0
     ''' <summary>

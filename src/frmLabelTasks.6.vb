@@ -463,7 +463,7 @@ Partial Public Class frmLabelTasks
     End Sub
 
     Private Sub butt_Preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butt_Preview.Click
-        Dim frmPreview As New frmListPreview
+        Dim frmPreview As New frmListWindow
         Dim objListEvents As New LabelListEventsManager
 
         If gl_lMasterFileMax >= 0 Then
@@ -756,12 +756,12 @@ Partial Public Class frmLabelTasks
 
                 ' A name is accepted only if it is not empty, is not the "*.TXT" pattern left
                 ' unchanged, and ends in .TXT in any case.
-                If Len(gl_sExportFile) > 0 And UCase(gl_sExportFile) <> "*.TXT" And UCase(Right(gl_sExportFile, 4)) = ".TXT" Then
+                If Len(gl_sExportFile) > 0 And UCase(gl_sExportFile) <> "*.TXT" And UCase(Microsoft.VisualBasic.Right(gl_sExportFile, 4)) = ".TXT" Then
                     frmExportProg = New frmExportProgress
                     frmExportProg.Show()
                 End If
             Catch objErr As Exception
-                If Len(gl_sExportFile) > 0 And UCase(gl_sExportFile) <> "*.TXT" And UCase(Right(gl_sExportFile, 4)) = ".TXT" Then
+                If Len(gl_sExportFile) > 0 And UCase(gl_sExportFile) <> "*.TXT" And UCase(Microsoft.VisualBasic.Right(gl_sExportFile, 4)) = ".TXT" Then
                     frmExportProg = New frmExportProgress
                     frmExportProg.Show()
                 End If

@@ -38,7 +38,7 @@ Public Class frmPrintForm
             streamToPrint = New StreamReader([gl_sPrintFile])
             Try
                 printFont = New Font("Lucida Console", 8)
-                Dim pd As New PrintDocument
+                Dim pd As New System.Drawing.Printing.PrintDocument
                 AddHandler pd.PrintPage, AddressOf Me.pd_PrintPage
                 If ([gl_sPrintFile] = [gl_sThisAppPath] & "OrderForm.tmp") Or ([gl_sPrintFile] = [gl_sThisAppPath] & "EOrder.txt") Then
                     pd.DefaultPageSettings.Landscape = False
