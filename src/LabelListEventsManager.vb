@@ -638,7 +638,7 @@ Public Class LabelListEventsManager
                                 End If
                             End If
                         Else
-                            If lMinCell = 3 Then
+                            If gl_iPassRefCol = 3 Then
                                 ' Have clicked on the Print column.... - toggle the box selected/deselected....
 
                                 If gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED Then

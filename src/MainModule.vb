@@ -245,6 +245,9 @@ Module MainModule
                     gl_bBarcodeFontInstalled = False
                 End Try
             End If
+        Else
+            sAppFileData = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SYSTEMMESSAGE01.DLL")
+            sMsgString = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SYSTEMMESSAGE0A.DLL")
         End If
         ' evaluate demo mode before displaying anything else
 
@@ -600,11 +603,11 @@ Module MainModule
         If Len(FileString) = 0 Then
             sExtractFileName = "Untitled"
         Else
-            ' Finds the last backslash. "C:\Labels\shop.lbl" gives "shop.lbl", a string with no
-            ' backslash is returned unchanged, and a trailing backslash gives an empty string.
+            ' Finds the last backslash or slash. "C:\Labels\shop.lbl" gives "shop.lbl", a string with
+            ' neither is returned unchanged, and a trailing backslash gives an empty string.
             For lCurrChar = 1 To lLength
 
-                If Mid(FileString, lCurrChar, 1) = "\" Then
+                If Mid(FileString, lCurrChar, 1) = "\" Or Mid(FileString, lCurrChar, 1) = "/" Then
                     lTrace = lCurrChar
                 End If
             Next
@@ -691,12 +694,12 @@ Module MainModule
         Dim Location As [String]
         Dim lChar As Long
         Dim lLast As Long
-        ' Keeps everything up to and including the last backslash, so the returned folder always
-        ' ends in "\" and callers append file names directly. For example,
+        ' Keeps everything up to and including the last backslash or slash, so the returned folder always
+        ' ends in "\" (or "/") and callers append file names directly. For example,
         ' "C:\Apps\LT\LabelTasks.exe" gives "C:\Apps\LT\".
         Location = [Assembly].GetExecutingAssembly().Location
         For lChar = 1 To Len(Location)
-            If Mid(Location, lChar, 1) = "\" Then
+            If Mid(Location, lChar, 1) = "\" Or Mid(Location, lChar, 1) = "/" Then
                 lLast = lChar
             End If
         Next lChar
@@ -746,6 +749,8 @@ Module MainModule
             sFilename = "C:\WINDOWS\SYSTEM32\SYSTEMMESSAGE03.DLL"
         ElseIf bPathExists("C:\WINNT") Then
             sFilename = "C:\WINNT\SYSTEM32\SYSTEMMESSAGE03.DLL"
+        Else
+            sFilename = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SYSTEMMESSAGE03.DLL")
         End If
 
         iFileHandle = FreeFile()
@@ -780,6 +785,8 @@ Module MainModule
             sPath = "C:\WINDOWS\SYSTEM32\SYSTEMMESSAGE02.DLL"
         ElseIf bPathExists("C:\WINNT") Then
             sPath = "C:\WINNT\SYSTEM32\SYSTEMMESSAGE02.DLL"
+        Else
+            sPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SYSTEMMESSAGE02.DLL")
         End If
         Try
             gl_sDesignApplicationPath = Nothing

@@ -15,7 +15,7 @@ Public Class frmExportProgress
     Private Sub frmExportProgress_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Start the export file
 
-        lblStatus.Text = "Exporting " & gl_sImportFile
+        lblStatus.Text = "Exporting " & gl_sExportFile
         'Start hidden
         Me.Hide()
 
@@ -87,8 +87,8 @@ Public Class frmExportProgress
             'open the export file
             FileOpen(lExportFileNo, gl_sExportFile, OpenMode.Output)
 
-            ' Records run from 1, so second index 0 is never exported.
-            For lLoop = 1 To gl_lMasterFileMax
+            ' Records run from 0 to gl_lMasterFileMax.
+            For lLoop = 0 To gl_lMasterFileMax
                 ' Label No. 6 chrs
                 sLabel = gl_sMasterFileArray(9, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(9, lLoop)), gl_WHITE_SPACE)
 
@@ -113,7 +113,7 @@ Public Class frmExportProgress
                 sAlternateRevision = gl_sMasterFileArray(12, lLoop) & StrDup(8 - Len(gl_sMasterFileArray(12, lLoop)), gl_WHITE_SPACE)
 
                 ' Labels/ Part No. 5 chrs()
-                sRevision = gl_sMasterFileArray(2, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(2, lLoop)), gl_WHITE_SPACE)
+                sLabelsPerPartNo = gl_sMasterFileArray(2, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(2, lLoop)), gl_WHITE_SPACE)
 
                 ' Contains Part No. 5 chrs()
                 sContainsPartNo = gl_sMasterFileArray(3, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(3, lLoop)), gl_WHITE_SPACE)
@@ -152,12 +152,16 @@ Public Class frmExportProgress
                 End If
 
                 ' Print the line to the file
-                PrintLine(lExportFileNo, sLabel & "," & sPartNumber & "," & sRevision & "," & sAlternateRevision & "," _
+                PrintLine(lExportFileNo, sLabel & "," & sPartNumber & "," & sRevision & "," & sAlternateRevision & "," & sLabelsPerPartNo & "," _
                         & sContainsPartNo & "," & sRawMaterial & "," & sLabelType & "," & _
                         sInventoryNumber & "," & sLabelPDM & "," & sVendorMat & "," & sNumSignatures)
-                ' Percent done, e.g. record 50 of 200 gives 25. An empty master list skips the
-                ' loop, so this never divides by zero.
-                ProgressBar.Value = (lLoop / gl_lMasterFileMax) * 100
+                ' Percent done, e.g. record 50 of 200 gives 25. A single record (max 0) would
+                ' divide 0 by 0, so it gets 100 directly.
+                If gl_lMasterFileMax > 0 Then
+                    ProgressBar.Value = (lLoop / gl_lMasterFileMax) * 100
+                Else
+                    ProgressBar.Value = 100
+                End If
 
             Next
 

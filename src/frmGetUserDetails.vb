@@ -132,6 +132,8 @@ Public Class frmGetUserDetails
             sFilePath = "C:\WINDOWS\SYSTEM32\SYSTEMMESSAGE03.DLL"
         ElseIf bPathExists("C:\WINNT") Then
             sFilePath = "C:\WINNT\SYSTEM32\SYSTEMMESSAGE03.DLL"
+        Else
+            sFilePath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SYSTEMMESSAGE03.DLL")
         End If
 
 

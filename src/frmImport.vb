@@ -374,7 +374,7 @@ Public Class frmImport
                     End If
                     s(6) = s(6).Trim(" ")
                     For iVal1 = 1 To Len(s(6))
-                        If Mid(s(3), iVal1, 1) = "." Then
+                        If Mid(s(6), iVal1, 1) = "." Then
                             PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column E - Label Type Invalid")
                             bDoHeader = True
                             bValidRec = False

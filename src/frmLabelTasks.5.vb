@@ -137,12 +137,12 @@ Partial Public Class frmLabelTasks
 
                 ' save the last accessed path.
                 For l_iStringPointer = 1 To Len(gl_sFileName)
-                    If Mid(gl_sFileName, l_iStringPointer, 1) = "\" Then
+                    If Mid(gl_sFileName, l_iStringPointer, 1) = "\" Or Mid(gl_sFileName, l_iStringPointer, 1) = "/" Then
                         iLastEndChar = l_iStringPointer
                     End If
                 Next l_iStringPointer
-                ' Keeps everything up to and including the last backslash. "C:\Labels\shop.lab"
-                ' gives "C:\Labels\". With no backslash iLastEndChar stays 0 and the path becomes
+                ' Keeps everything up to and including the last backslash or slash. "C:\Labels\shop.lab"
+                ' gives "C:\Labels\". With neither iLastEndChar stays 0 and the path becomes
                 ' "".
                 gl_sLastAccessedPath = Mid(gl_sFileName, 1, iLastEndChar)
             Catch exp As Exception
@@ -627,7 +627,7 @@ Partial Public Class frmLabelTasks
 
                 ' save the last accessed path.
                 For l_iStringPointer = 1 To Len(gl_sFileName)
-                    If Mid(gl_sFileName, l_iStringPointer, 1) = "\" Then
+                    If Mid(gl_sFileName, l_iStringPointer, 1) = "\" Or Mid(gl_sFileName, l_iStringPointer, 1) = "/" Then
                         iLastEndChar = l_iStringPointer
                     End If
                 Next l_iStringPointer
@@ -644,7 +644,7 @@ Partial Public Class frmLabelTasks
                 objEvent.bLabelDetailsManager(Me, EV_FILEOPEN)
 
                 For l_iStringPointer = 1 To Len(gl_sFileName)
-                    If Mid(gl_sFileName, l_iStringPointer, 1) = "\" Then
+                    If Mid(gl_sFileName, l_iStringPointer, 1) = "\" Or Mid(gl_sFileName, l_iStringPointer, 1) = "/" Then
                         iLastEndChar = l_iStringPointer
                     End If
                 Next l_iStringPointer

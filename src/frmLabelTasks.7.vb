@@ -423,7 +423,7 @@ Partial Public Class frmLabelTasks
 				
 				'loop traverses string in attempt to arrive at stop point
 				For lIterate3 = 1 To VB.Len(gl_sFileName)
-					If Mid(gl_sFileName, lIterate3, 1) = "\" Then
+					If Mid(gl_sFileName, lIterate3, 1) = "\" Or Mid(gl_sFileName, lIterate3, 1) = "/" Then
 						lIterIndex = lIterate3
 					End If
 				Next lIterate3
