@@ -489,15 +489,16 @@ Module MainModule
             ' Create the main screen
             '------------------------------------------------------------------------
 
-            frmMain = New frmLabelTasks()
-            frmMain.Show()
-
-            ' store command line arguments if any occur at startup
+            ' store command line arguments if any occur at startup; the main window's Load,
+            ' which Show runs, opens gl_sLaunchFile
             If sArgs.Length > 0 Then
                 gl_sLaunchFile = sArgs(0)
             Else
                 gl_sLaunchFile = Nothing
             End If
+
+            frmMain = New frmLabelTasks()
+            frmMain.Show()
             '-----------------------------------------------------------------------
             ' Now launch the application
             '-----------------------------------------------------------------------

@@ -42,7 +42,7 @@ Public Class PrintDocument
         ' type without one fails and returns False.
         Operation = "Print"
 
-        Parameters = vbNullString
+        Parameters = ""
         ' The printing application starts with C:\ as its working directory.
         Directory = "C:\"
 
