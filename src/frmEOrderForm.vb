@@ -368,14 +368,14 @@ Public Class frmEOrderForm
                 'Check for VALID E-Mail Address
                 'is there a @???
                 For iTempTest = 1 To Len(txtEMail.Text)
-                    If Mid(txtEMail.Text, 1, iTempTest) = "@" Then Exit For
+                    If Mid(txtEMail.Text, iTempTest, 1) = "@" Then Exit For
                 Next iTempTest
                 'if not an "@" then on the last loop of the above
                 'loop our variable will be one longer than the 
                 'string length e.g. string length is 5 and
                 'above loop counter ends at 6, hence this test
                 'to see if anything is wrong with the e-mail address!
-                If iTempTest = Len(txtEMail.Text) Then
+                If iTempTest = Len(txtEMail.Text) + 1 Then
                     ErrorMsg("You Must Enter A Valid E-Mail Address e.g. Someone@SomeOrganisation.com")
                     Exit Sub
                 End If

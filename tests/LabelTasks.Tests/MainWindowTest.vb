@@ -34,6 +34,7 @@ Public MustInherit Class MainWindowTest
         gl_bDefaultLabelStyleSet = False
         gl_iDefaultLabelIndex = 0
         gl_iLabelStyleContext = 0
+        bObjListTableInitialised = False
         frmMain = New frmLabelTasks()
         frmMain.Show()
         Application.DoEvents()
