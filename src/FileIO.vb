@@ -48,6 +48,8 @@ Public Class FileIO
                 Next lRecord
                 FileClose(iFileNum)
                 gl_lMasterFileMax = gl_lMasterFileMax + lRecs
+                ' The list shows the records only of an open file (EV_FILEOPEN fills it).
+                gl_bFileOpen = True
                 Return True
             End If
         Catch exFile As Exception

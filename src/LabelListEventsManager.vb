@@ -129,7 +129,9 @@ Public Class LabelListEventsManager
                         '# finally bind the datagrid to the table
                         .SelectedLabelsGrid.DataSource = .objListTable
                         Call Adjust_DataGrid.ColWidthNegotiate(.SelectedLabelsGrid, gl_lMasterFileMax, 270)
-                        .SelectedLabelsGrid.CurrentRowIndex = CInt(gl_lLastReferencedItem)
+                        ' An empty grid has no row to make current (Mono's grid then throws and
+                        ' never moves its current row again).
+                        If Not gl_bListEmpty Then .SelectedLabelsGrid.CurrentRowIndex = CInt(gl_lLastReferencedItem)
                         ' A rebuilt table holds only real records, so any placeholder row is gone.
                         gl_bNullRowAdded = False
                         ToggleListControls()
@@ -237,7 +239,11 @@ Public Class LabelListEventsManager
                                 .objListTable.Rows.RemoveAt(gl_lMasterFileMax)
                             End If
 
+                            ' The first row goes in while the grid is unbound: Mono's grid, bound to an
+                            ' empty table, never moves its current row again after that add.
+                            If gl_bListEmpty Then .SelectedLabelsGrid.DataSource = Nothing
                             .objListTable.Rows.Add(.objListRow)
+                            If gl_bListEmpty Then .SelectedLabelsGrid.DataSource = .objListTable
 
                             gl_bNullRowAdded = False
                             AddNullRow()
@@ -646,6 +652,8 @@ Public Class LabelListEventsManager
                                 ElseIf gl_sMasterFileArray(7, lMaxCell) = LABEL_X Then
                                     gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED
                                 End If
+                                objLabelListRow = objLabelListTable.Rows(lMaxCell)
+                                objLabelListRow("Select") = gl_sMasterFileArray(7, lMaxCell)
 
                             End If
 

@@ -469,7 +469,10 @@ Partial Public Class frmLabelTasks
         If gl_lMasterFileMax >= 0 Then
             ' The shared list window reads gl_iListWindowContext to know it is showing a preview.
             gl_iListWindowContext = gl_iPreviewContext
+            gl_bObjLabelListTableInitialised = False
             frmPreview.ShowDialog()
+            ' The list shows the print marks ticked in the preview.
+            objListEvents.ListEventsManager(Me, EV_LIST_INITIALISE)
         Else
             MsgBox("No labels to list!", MsgBoxStyle.Information, "Label Tasks")
         End If

@@ -605,6 +605,7 @@ Public Class frmListWindow
     ' Sorts the array in place across the full range, then rebuilds the rows from the new order.
     objLabelQuicksort.Sort(gl_sMasterFileArray, 0, gl_lMasterFileMax)
 
+    gl_bObjLabelListTableInitialised = False
     RefreshList()
 
   End Sub

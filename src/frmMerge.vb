@@ -321,6 +321,9 @@ Public Class frmMerge
                     Next lSourceRowCnt
                 End If
 
+                ' Cancel while a duplicate waits: only the original rows go back.
+                If pb_bCancelClicked = True Then lDuplicateRowCnt = 0
+
                 'Move the backup array data and appended data back into the main array:
                 For lSourceRowCnt = 0 To pb_lBackupMasterMax + lDuplicateRowCnt
                     For lBackupMasterFileRowCnt = 0 To 12
