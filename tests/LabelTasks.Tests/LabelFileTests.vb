@@ -12,12 +12,6 @@ Public Class LabelFileTests
 
     Private Const TITLE_END As String = "] - Label Tasks 1.3 (UNLICENSED EVALUATION COPY -  14 USES LEFT)"
 
-    ''' <summary>Each test's main window builds its list table anew, as in a program just started.</summary>
-    <SetUp>
-    Public Sub NewListTable()
-        bObjListTableInitialised = False
-    End Sub
-
     ''' <summary>Queues the answers, does the action, and returns the messages it showed.</summary>
     Private Function Answered(ByVal answers As Action(Of DialogAnswerer), ByVal act As Action) As List(Of String)
         Using d As New DialogAnswerer()
