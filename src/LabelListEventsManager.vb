@@ -343,6 +343,9 @@ Public Class LabelListEventsManager
 
                                 iTempMaxRows = iSortLoopVariable
 
+                            Else
+                                ' Cleared while bound: Mono's grid keeps the selection of removed rows.
+                                .SelectedLabelsGrid.UnSelect(iSortLoopVariable)
                             End If
 
                         Next iSortLoopVariable
@@ -375,15 +378,9 @@ Public Class LabelListEventsManager
 
                         Application.DoEvents()
 
-                        For iSortLoopVariable = 0 To gl_lMasterFileMax
-
-                            If .SelectedLabelsGrid.IsSelected(iSortLoopVariable) Then
-
-                                .objListTable.Rows.RemoveAt(iSortLoopVariable)
-
-                            End If
-
-                        Next iSortLoopVariable
+                        ' The unbound grid knows no selection, so the list is rebuilt from the
+                        ' packed array.
+                        ListEventsManager(MainForm, EV_LIST_INITIALISE)
 
                         ' An empty result also clears every remaining grid row.
                         If gl_lMasterFileMax < 0 Then

@@ -463,6 +463,8 @@ Module MainModule
                 Catch excp4 As Exception
                 End Try
             End If
+            ' A first start that chose the help notes left the HelpRequired marker.
+            If bFileExists(gl_sThisAppPath + "HelpRequired") Then gl_bHelpOn = True
 
             Dim frmSplash2 As New frmSplash()
             frmSplash2.Show()
@@ -936,8 +938,9 @@ Module MainModule
         bWinWordPresent = True
 
         ' The fixed install path is tried first; the drive-wide search runs only when Word is not
-        ' there.
-        If Not (bFileExists("C:\Program Files\Microsoft Office\Office\WinWord.exe")) Then
+        ' there. Outside Windows there is no command interpreter to search with, and the shell's
+        ' Print verb (the shell32 stand-in) prints the document itself.
+        If Not (bFileExists("C:\Program Files\Microsoft Office\Office\WinWord.exe")) And Environment.OSVersion.Platform = PlatformID.Win32NT Then
             ' Begin WinWord traul
             ' Remove the finishedwinwordtraul file if it exists
             If bFileExists(gl_sThisAppPath + "FinishedWinWordTraul") Then

@@ -703,7 +703,6 @@ Partial Class frmEOrderForm
         '
         'frmEOrderForm
         '
-        Me.AcceptButton = Me.butt_OK
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(600, 508)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.groupSiteLicenceCosts, Me.butt_Cancel, Me.butt_OK, Me.GroupBox3, Me.GroupBox2, Me.GroupBox1, Me.Label16, Me.Label15, Me.PictureBox1})

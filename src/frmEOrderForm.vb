@@ -362,6 +362,7 @@ Public Class frmEOrderForm
                 Exit Sub
 
             End If
+        End If
 
             'CHECK FOR E-MAIL ADRESS???
             If Len(txtEMail.Text) > 0 Then
@@ -384,7 +385,6 @@ Public Class frmEOrderForm
                 txtEMail.Focus()
                 Exit Sub
             End If
-        End If
 
         ' The print question is asked first, but it is only acted on once the file has been
         ' written.

@@ -171,6 +171,7 @@ Public Class frmImport
             ' the number of columns beyond the eleventh, e.g. 13 commas gives 3.
             If lMaxOffset < 10 Then
                 MsgBox("CSV File not in correct style, please see Import Help in the Help menu of Label Tasks.", 16, "CSV Import Style Incorrect")
+                FileClose(lErrorCount)
                 Return False
             Else
                 If lMaxOffset > 10 Then

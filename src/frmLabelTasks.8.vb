@@ -511,6 +511,8 @@ Partial Public Class frmLabelTasks
 					objListRow("Label Type") = ComboType.Items(iTypeArg)
 				End If
 			Next lCount
+			' Mono's grid does not repaint rows whose bound values change.
+			SelectedLabelsGrid.Refresh()
 			
 			Return True
 			
@@ -608,6 +610,7 @@ Partial Public Class frmLabelTasks
 							objListRow("Qty") = gl_sMasterFileArray(8, lQtyCount)
 						End If
 					Next lQtyCount
+					SelectedLabelsGrid.Refresh()
 					Exit Sub
 				Else
 					MsgBox("Whole numbers between 1 and 99 are only accepted for quantity values!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Quantity Not Acceptable")
@@ -664,6 +667,7 @@ Partial Public Class frmLabelTasks
 		Call methodList.ToggleListControls()
 		
 		gl_bChangesMade = True
+		SelectedLabelsGrid.Refresh()
 		
 	End Sub
 	
@@ -686,6 +690,7 @@ Partial Public Class frmLabelTasks
 		Call methodList.ToggleListControls()
 		
 		gl_bChangesMade = True
+		SelectedLabelsGrid.Refresh()
 		
 	End Sub
 	
