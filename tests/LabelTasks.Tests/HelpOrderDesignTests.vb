@@ -155,6 +155,16 @@ Public Class HelpOrderDesignTests
         f.optionPaymentMethod.SelectedIndex = 1
     End Sub
 
+    ''' <summary>
+    ''' Enter in a box, as the message loop hands it on: first to the form's keys (where an accept
+    ''' button would take it), then to the box's own KeyPress; returns the box that has the focus then.
+    ''' </summary>
+    Private Shared Function PressEnter(ByVal box As TextBox) As String
+        Dim msg As Message = Message.Create(box.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero)
+        If Not box.PreProcessMessage(msg) Then Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
+        Return box.FindForm().ActiveControl.Name
+    End Function
+
     Private Shared Function Prices(ByVal f As frmEOrderForm) As String
         Return String.Join(" ", {f.txtQuantity.Text, f.txtAtEach.Text.Trim(), f.txtCost.Text, f.txtVAT.Text, f.txtTotal.Text})
     End Function
@@ -230,7 +240,7 @@ Public Class HelpOrderDesignTests
     End Sub
 
     <Test>
-    Public Sub OrderFormPricesTheScaleAndRefusesMissingCountryPaymentOrEMailAt()
+    Public Sub OrderFormPricesTheScaleMovesOnWithEnterAndRefusesMissingCountryPaymentOrEMail()
         Dim seen As New List(Of String)
         If File.Exists(OrderFile) Then File.Delete(OrderFile)
         Using d As New DialogAnswerer()
@@ -250,27 +260,28 @@ Public Class HelpOrderDesignTests
                                 seen.Add("[" & f.txtQuantity.Text & "]")
                                 f.txtQuantity.Text = "2"
                                 FillPostalDetails(f)
+                                seen.Add(String.Join(",", {f.txtName, f.txtCompany, f.txtAddress1}.Select(AddressOf PressEnter)))
                                 f.txtCountry.Text = ""
                                 f.butt_OK.PerformClick()
                                 f.txtCountry.Text = "Ireland"
                                 f.optionPaymentMethod.SelectedIndex = -1
                                 f.butt_OK.PerformClick()
                                 f.optionPaymentMethod.SelectedIndex = 1
-                                f.txtAddress1.Text = ""
-                                f.txtAddress2.Text = "Salthill"
                                 f.txtEMail.Text = "mary.byrne.example"
+                                f.butt_OK.PerformClick()
+                                f.txtEMail.Text = ""
                                 f.butt_OK.PerformClick()
                                 seen.Add(f.Visible.ToString())
                                 f.butt_Cancel.PerformClick()
                             End Sub)
-            d.Press("OK").Press("OK").Press("OK").Press("OK")
+            d.Press("OK").Press("OK").Press("OK").Press("OK").Press("OK")
             frmMain.mnuHelpOrderRegisteredVersion.PerformClick()
             Assert.That(d.Pending, [Is].EqualTo(0))
             Assert.That(d.Messages, [Is].EqualTo(New String() {"Numbers Only Here!", "You Must Enter A Country", "You must select a method of payment!",
-                                                                "You Must Enter A Valid E-Mail Address e.g. Someone@SomeOrganisation.com"}))
+                                                                "You Must Enter A Valid E-Mail Address e.g. Someone@SomeOrganisation.com", "You Must Enter An E-Mail Address"}))
         End Using
         Assert.That(seen, [Is].EqualTo(New String() {"1 99 99 20.79 119.79", "True False", "False True", " 0 0 0 0",
-                                                      "95", "90", "90", "85", "85", "80", "80", "75", "75", "70", "[]", "True"}))
+                                                      "95", "90", "90", "85", "85", "80", "80", "75", "75", "70", "[]", "txtCompany,txtAddress1,txtAddress2", "True"}))
         Assert.That(File.Exists(OrderFile), [Is].False)
     End Sub
 

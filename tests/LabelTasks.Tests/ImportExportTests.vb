@@ -99,7 +99,7 @@ Public Class ImportExportTests
     End Sub
 
     <Test>
-    Public Sub ImportRefusesAFileOfFewerThanElevenColumnsAndAListThatHasLabels()
+    Public Sub ImportRefusesAFileOfFewerThanElevenColumnsThenImportsAGoodOneAndRefusesAListThatHasLabels()
         Dim sFile As String = WriteCsv("1.5,2,5012345678900,A12,010124,310124,0,17.5,6 x 1L,Organic Apple Juice")
         Using d As DialogAnswerer = ImportFile(sFile, "OK")
             d.OnForm(Of frmImport)(Sub(f) Later(f, f.butt_CancelAction), Function(f) f.butt_NextAction.Enabled)
@@ -112,14 +112,20 @@ Public Class ImportExportTests
         Assert.That(gl_lMasterFileMax, [Is].EqualTo(-1))
         Assert.That(gl_bListEmpty, [Is].True)
 
-        AddLabel("Brown Bread", "2", 2)
+        sFile = WriteCsv("1.5,2,5012345678900,A12,010124,310124,0,17.5,6 x 1L,AJ001,Organic Apple Juice")
+        Using d As DialogAnswerer = ImportFile(sFile, "OK")
+            frmMain.mnuToolsImport.PerformClick()
+            Application.DoEvents()
+            Assert.That(d.Messages.Last(), [Is].EqualTo("Import Completed Successfully!"))
+        End Using
+
         Using d As New DialogAnswerer()
             d.Press("OK")
             frmMain.mnuToolsImport.PerformClick()
             Application.DoEvents()
             Assert.That(d.Messages, [Is].EqualTo(New String() {"You must open a New label file before Importing information."}))
         End Using
-        Assert.That(GridDescriptions().Where(Function(s) s.Trim() <> ""), [Is].EqualTo(New String() {"Brown Bread"}))
+        Assert.That(GridDescriptions(), [Is].EqualTo(New String() {"Organic Apple Juice"}))
     End Sub
 
     ''' <summary>Tools > Export to this file; returns the export window's status line.</summary>

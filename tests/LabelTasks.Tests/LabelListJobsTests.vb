@@ -48,6 +48,35 @@ Public Class LabelListJobsTests
         Next
     End Sub
 
+    ''' <summary>What the screen shows of a grid cell, as its pixels.</summary>
+    Private Function CellOnScreen(ByVal iRow As Integer, ByVal iCol As Integer) As String
+        For i As Integer = 1 To 3
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        Next
+        Dim r As Rectangle = frmMain.SelectedLabelsGrid.RectangleToScreen(frmMain.SelectedLabelsGrid.GetCellBounds(iRow, iCol))
+        Using b As New Bitmap(r.Width, r.Height)
+            Using g As Graphics = Graphics.FromImage(b)
+                g.CopyFromScreen(r.Location, Point.Empty, r.Size)
+            End Using
+            Using m As New MemoryStream()
+                b.Save(m, Imaging.ImageFormat.Bmp)
+                Return Convert.ToBase64String(m.ToArray())
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Makes a change and tells, for each of these rows, whether the screen shows its column iCol
+    ''' anew. The window keeps clear of the dialogs, whose closing would repaint what they covered.
+    ''' </summary>
+    Private Function ShownAnew(ByVal change As Action, ByVal iCol As Integer, ByVal ParamArray iRows() As Integer) As Boolean()
+        frmMain.Location = Point.Empty
+        Dim before As List(Of String) = iRows.Select(Function(i) CellOnScreen(i, iCol)).ToList()
+        change()
+        Return iRows.Select(Function(i, n) CellOnScreen(i, iCol) <> before(n)).ToArray()
+    End Function
+
     Private Sub AddThree()
         NewList()
         AddLabel("Cherry Jam", "3.10", 1, "5000000000017")
@@ -147,18 +176,30 @@ Public Class LabelListJobsTests
     End Sub
 
     <Test>
-    Public Sub DeleteRemovesTheSelectedRowsAndRenumbers()
+    Public Sub DeleteRemovesTheSelectedRowsRenumbersClearsTheDetailsAndCloseAsksToSave()
         AddThree()
         AddLabel("Dates", "2.00", 1)
-        SelectRows(0, 2)
+        AddLabel("Eggs", "2.10", 1)
+        ClickCell(1, 1)
+        gl_bChangesMade = False ' as after a save
+        SelectRows(1, 3)
         frmMain.butt_Delete.PerformClick()
         Application.DoEvents()
-        Assert.That(Rows().Select(Function(s) s.Split("|"c)(0)), [Is].EqualTo({"Apple Juice", "Dates"}))
-        Assert.That(frmMain.objListTable.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("No. "))), [Is].EqualTo({" 1", " 2"}))
-        Assert.That(gl_sMasterFileArray(0, 1) & "|" & frmMain.lblLabelTotal.Text.Trim(), [Is].EqualTo("Dates|2"))
+        Assert.That(Rows().Select(Function(s) s.Split("|"c)(0)), [Is].EqualTo({"Cherry Jam", "Banana", "Eggs"}))
+        Assert.That(frmMain.objListTable.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("No. "))), [Is].EqualTo({" 1", " 2", " 3"}))
+        Assert.That(gl_sMasterFileArray(0, 2) & "|" & frmMain.lblLabelTotal.Text.Trim(), [Is].EqualTo("Eggs|3"))
+        Assert.That(frmMain.txtProductName.Text & "|" & frmMain.butt_Change.Enabled & "|" & gl_bChangesMade, [Is].EqualTo("|False|True"))
+        ' the last row, then a click in the list
+        SelectRows(2)
+        frmMain.mnucontextLabelListDelete.PerformClick()
+        ClickCell(0, 1)
+        Assert.That(frmMain.txtProductName.Text & "|" & gl_lMasterFileMax, [Is].EqualTo("Cherry Jam|1"))
         SelectRows(0, 1)
         frmMain.mnuEditDelete.PerformClick()
         Assert.That(gl_lMasterFileMax & "|" & frmMain.objListTable.Rows.Count & "|" & frmMain.butt_Delete.Enabled, [Is].EqualTo("-1|0|False"))
+        d.Press("Cancel")
+        frmMain.mnuFileClose.PerformClick()
+        Assert.That(d.Messages, [Is].EqualTo({"Do you want to save changes made?"}))
     End Sub
 
     <Test>
@@ -180,7 +221,7 @@ Public Class LabelListJobsTests
         frmMain.contextChangeAllSelect.PerformClick()
         Assert.That(frmMain.lblSelectedTotal.Text.Trim() & "|" & frmMain.butt_PrintLabels.Enabled & "|" & frmMain.contextChangeAllSelect.Text, [Is].EqualTo("0|False|Select All Labels For Printing"))
         SelectRows(0, 2)
-        frmMain.mnucontextLabelListSelect_Select.PerformClick()
+        Assert.That(ShownAnew(AddressOf frmMain.mnucontextLabelListSelect_Select.PerformClick, 4, 0, 2), Has.All.True)
         Assert.That(Rows().Select(Function(s) s.Split("|"c)(3)), [Is].EqualTo({CStr(LABEL_CHECKED), " ", CStr(LABEL_CHECKED)}))
         Assert.That(frmMain.lblSelectedTotal.Text.Trim(), [Is].EqualTo("2"))
         SelectRows(2)
@@ -254,11 +295,11 @@ Public Class LabelListJobsTests
         d.Type("2.5").Press("OK").Type("12")
         frmMain.contextChangeAllQuantity.PerformClick()
         Assert.That(Rows().Select(Function(s) s.Split("|"c)(1)), [Is].EqualTo({"12", "12", "12"}))
-        SelectRows(1)
+        SelectRows(0, 2)
         d.Type("150").Press("OK").Type("07")
-        frmMain.mnucontextLabelListChangeQuantity.PerformClick()
-        Assert.That(Enumerable.Range(0, 3).Select(Function(i) gl_sMasterFileArray(8, i)), [Is].EqualTo({"12", "7", "12"}))
-        Assert.That(Rows()(1).Split("|"c)(1), [Is].EqualTo("7"))
+        Assert.That(ShownAnew(AddressOf frmMain.mnucontextLabelListChangeQuantity.PerformClick, 2, 0, 2), Has.All.True)
+        Assert.That(Enumerable.Range(0, 3).Select(Function(i) gl_sMasterFileArray(8, i)), [Is].EqualTo({"7", "12", "7"}))
+        Assert.That(Rows().Select(Function(s) s.Split("|"c)(1)), [Is].EqualTo({"7", "12", "7"}))
         Assert.That(d.Messages, [Is].EqualTo({"Whole numbers between 1 and 99 are only accepted for quantity values!"}))
         Assert.That(d.Pending, [Is].EqualTo(0))
     End Sub
@@ -267,7 +308,7 @@ Public Class LabelListJobsTests
     Public Sub LabelTypeChangesForTheSelectedLabelsAndForAll()
         AddThree()
         SelectRows(0, 2)
-        frmMain.mnucontextLabelListChangeTypeTo3.PerformClick()
+        Assert.That(ShownAnew(AddressOf frmMain.mnucontextLabelListChangeTypeTo3.PerformClick, 3, 0, 2), Has.All.True)
         Assert.That(Rows().Select(Function(s) s.Split("|"c)(2)), [Is].EqualTo({"3 Small", "1 Large", "3 Small"}))
         Assert.That(Val(gl_sMasterFileArray(4, 0)), [Is].EqualTo(4))
         d.OnForm(Of frmDefaultLabelStyle)(Sub(f)

@@ -203,6 +203,22 @@ Public Class PrintingTests
     End Sub
 
     <Test>
+    Public Sub ImportHelpPrintPrintsImportHelpDocAfterYesAndNothingAfterNo()
+        Dim before As HashSet(Of String) = PdfFiles()
+        Using d As New DialogAnswerer()
+            d.OnForm(Of frmRtfHelpGuide)(Sub(f) f.BeginInvoke(New Action(AddressOf f.buttPrint.PerformClick)), Function(f) f.buttPrint.Visible)
+            d.Press("No")
+            d.OnForm(Of frmRtfHelpGuide)(Sub(f) f.BeginInvoke(New Action(AddressOf f.buttPrint.PerformClick)))
+            d.Press("Yes")
+            d.OnForm(Of frmRtfHelpGuide)(Sub(f) f.butt_Close.PerformClick())
+            frmMain.mnuHelpImportExport.PerformClick()
+            Assert.That(d.Pending, [Is].EqualTo(0))
+            Assert.That(d.Messages, [Is].EqualTo(New String() {"About to print this help document."}))
+        End Using
+        Assert.That(WaitForPdfs(before, "IMPORTING LABELS FROM A CSV FILE", 2, 20).Count, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
     Public Sub OrderFormPrintsPortraitWithTheProductionSerialNumberAndLeavesOrderFormTxtAlone()
         gl_sProductionSerialNumber = New Random().Next(1000000, 9999999).ToString()
         Dim before As HashSet(Of String) = PdfFiles()

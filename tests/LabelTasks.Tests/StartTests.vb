@@ -11,6 +11,7 @@ Public Class StartTests
         sDataPath = Path.Combine(Path.GetTempPath(), "lt-appdata-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(sDataPath)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", sDataPath)
+        File.Delete(sGetAppPath() & "HelpRequired")
     End Sub
 
     Private ReadOnly Property CounterFile As String
@@ -20,8 +21,9 @@ Public Class StartTests
     End Property
 
     ''' <summary>Starts Main in this process and returns what the screens showed, in order.</summary>
-    Private Function StartAsUser(ByVal bFirstRun As Boolean) As List(Of String)
+    Private Function StartAsUser(ByVal bFirstRun As Boolean, Optional ByVal bWantsHelp As Boolean = False) As List(Of String)
         Dim seen As New List(Of String)
+        gl_bHelpOn = False ' as in a new process
         Using d As New DialogAnswerer()
             d.OnForm(Of frmDemo)(Sub(f)
                                      seen.Add("demo" & f.lblUsesLeft.Text)
@@ -36,7 +38,7 @@ Public Class StartTests
                                          End Sub)
                 d.OnForm(Of frmStartHelp)(Sub(f)
                                               seen.Add("help")
-                                              f.buttNo.PerformClick()
+                                              If bWantsHelp Then f.buttYes.PerformClick() Else f.buttNo.PerformClick()
                                           End Sub)
             End If
             d.OnForm(Of frmSplash)(Sub(f) seen.Add("splash"))
@@ -45,6 +47,7 @@ Public Class StartTests
                                            seen.Add(f.Text)
                                            seen.Add(String.Join(",", f.Menu.MenuItems.Cast(Of MenuItem)().Where(Function(m) m.Visible).Select(Function(m) m.Text.Replace("&", ""))))
                                            seen.Add("currency " & f.lblCurrency.Text)
+                                           seen.Add("help " & f.buttHelpOff.Visible)
                                            f.Hide()
                                        End Sub, Function(f) f.ProductPicture.Visible)
             MainModule.Main(New String() {})
@@ -65,7 +68,14 @@ Public Class StartTests
 
         seen = StartAsUser(False)
         Assert.That(seen.Take(2), [Is].EqualTo(New String() {"demo 13", "splash"}))
+        Assert.That(seen(5), [Is].EqualTo("help False"))
         Assert.That(File.ReadAllText(CounterFile).Trim(), [Is].EqualTo("13"))
+    End Sub
+
+    <Test>
+    Public Sub AFirstStartThatChoosesTheHelpNotesHasThemOnAgainAtTheNextStart()
+        Assert.That(StartAsUser(True, True)(8), [Is].EqualTo("help True"))
+        Assert.That(StartAsUser(False)(5), [Is].EqualTo("help True"))
     End Sub
 
     ''' <summary>Runs the program in its own process (Program.Main) and returns what it printed.</summary>
