@@ -374,36 +374,9 @@ Public Class LabelListEventsManager
 
                         Next X
 
-                        .SelectedLabelsGrid.DataSource = Nothing
-
-                        Application.DoEvents()
-
-                        ' The unbound grid knows no selection, so the list is rebuilt from the
-                        ' packed array.
+                        ' The list is rebuilt from the packed array: numbered anew, without the
+                        ' placeholder row, and bound again.
                         ListEventsManager(MainForm, EV_LIST_INITIALISE)
-
-                        ' An empty result also clears every remaining grid row.
-                        If gl_lMasterFileMax < 0 Then
-                            gl_bListEmpty = True
-                            gl_lMasterFileMax = -1
-                            .objListTable.Clear()
-                        End If
-
-                        ' The placeholder row, when present, sits one past the last kept record.
-                        If gl_bNullRowAdded = True Then
-                            .objListTable.Rows.RemoveAt(gl_lMasterFileMax + 1)
-                            gl_bNullRowAdded = False
-                        End If
-
-                        ' Rows are renumbered because the "No. " column must match the packed
-                        ' record positions.
-                        For i = 0 To gl_lMasterFileMax
-                            .objListRow = .objListTable.Rows(i)
-                            .objListRow("No. ") = (Str(i + 1))
-                        Next i
-
-                        .SelectedLabelsGrid.DataSource = .objListTable
-
 
                         gl_bChangesMade = True
 
