@@ -13,11 +13,12 @@ Public Class autoMailer
     Public Function beginMail(ByVal sTo As String, ByVal sSubject As String, ByVal sAttachment As String, ByVal sBody As String) As Boolean
 
         Try
-            Using objMessage As New System.Net.Mail.MailMessage()
+            ' The attachment is disposed with the message, so that its file is released for the next mail.
+            Using objMessage As New System.Net.Mail.MailMessage(), objAttachment As New System.Net.Mail.Attachment(sAttachment)
                 objMessage.To.Add(sTo)
                 objMessage.Subject = sSubject
                 objMessage.Body = sBody
-                objMessage.Attachments.Add(New System.Net.Mail.Attachment(sAttachment))
+                objMessage.Attachments.Add(objAttachment)
                 Dim objClient As New System.Net.Mail.SmtpClient()
                 objClient.Send(objMessage)
             End Using

@@ -189,19 +189,54 @@ Public Class HelpOrderDesignTests
         Return False
     End Function
 
+    ''' <summary>The text of the EOrder.txt attached to a stored mail.</summary>
+    Private Shared Function AttachedOrder(ByVal sMail As String) As String
+        Dim iPart As Integer = sMail.IndexOf(vbCrLf & vbCrLf, sMail.IndexOf("EOrder.txt"))
+        Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(sMail.Substring(iPart).Split(New String() {"--"}, StringSplitOptions.None)(0).Replace(vbCrLf, "")))
+    End Function
+
+    ''' <summary>Starts the mail server stand-in, storing mail in sMailPath, once it listens.</summary>
+    Private Shared Function StartMailServer(ByVal sMailPath As String) As Process
+        Dim info As New ProcessStartInfo("mono", """" & gl_sThisAppPath & "MailServer/MailServer.exe"" 2525 """ & sMailPath & """")
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        StartMailServer = Process.Start(info)
+        StartMailServer.StandardOutput.ReadLine()
+    End Function
+
     <Test>
-    Public Sub SiteLicenceOrderIsPrintedAndMailedWithTheOrderFileAttached()
+    Public Sub MailLetsGoOfTheAttachedFileOnceSent()
+        Using server As Process = StartMailServer(sWorkPath & "mail")
+            Try
+                File.WriteAllText(OrderFile, "first order")
+                Assert.That(New autoMailer().beginMail("orders@vendor.example", "Order", OrderFile, ""), [Is].True)
+                ' The next order rewrites the same file at once.
+                File.WriteAllText(OrderFile, "second order")
+            Finally
+                server.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub TwoOrdersInOneRunAreEachMailedAndTheSiteLicenceOrderIsPrinted()
         Dim sMailPath As String = sWorkPath & "mail"
         Dim seen As New List(Of String)
         Dim sPdfs() As String = Pdfs()
         If File.Exists(OrderFile) Then File.Delete(OrderFile)
-        Dim info As New ProcessStartInfo("mono", """" & gl_sThisAppPath & "MailServer/MailServer.exe"" 2525 """ & sMailPath & """")
-        info.UseShellExecute = False
-        info.RedirectStandardOutput = True
-        Using server As Process = Process.Start(info)
+        Using server As Process = StartMailServer(sMailPath)
             Try
-                server.StandardOutput.ReadLine()
                 Using d As New DialogAnswerer()
+                    ' The first order, from the evaluation screen, is not printed.
+                    OrderByEMail(d, Sub(f)
+                                        FillPostalDetails(f)
+                                        f.butt_OK.PerformClick()
+                                    End Sub)
+                    d.Press("No")
+                    d.OnForm(Of frmOrderSent)(Sub(f)
+                                                  seen.Add("sent")
+                                                  f.okButt.PerformClick()
+                                              End Sub)
                     OrderByEMail(d, Sub(f)
                                         f.optionMultiple.Checked = True
                                         f.txtQuantity.Text = "12"
@@ -215,6 +250,10 @@ Public Class HelpOrderDesignTests
                                                   seen.Add("sent")
                                                   f.okButt.PerformClick()
                                               End Sub)
+                    Using frmEvaluation As New frmDemo()
+                        frmEvaluation.Show()
+                        frmEvaluation.buttOrderingInfo.PerformClick()
+                    End Using
                     frmMain.mnuHelpOrderRegisteredVersion.PerformClick()
                     Assert.That(d.Pending, [Is].EqualTo(0))
                     Assert.That(d.Messages, [Is].EqualTo(New String() {"About to submit your order via E-Mail, this may take several seconds - do you wish to print a copy of this order for your own records?"}))
@@ -223,20 +262,19 @@ Public Class HelpOrderDesignTests
                 server.Kill()
             End Try
         End Using
-        Assert.That(seen, [Is].EqualTo(New String() {"12 85 1020 214.2 1234.2", "sent"}))
-        Dim sMails() As String = Directory.GetFiles(sMailPath, "*.eml")
-        Assert.That(sMails.Length, [Is].EqualTo(1))
-        Dim sMail As String = File.ReadAllText(sMails(0))
-        StringAssert.Contains("orders@vendor.example", sMail)
+        Assert.That(seen, [Is].EqualTo(New String() {"sent", "12 85 1020 214.2 1234.2", "sent"}))
+        Dim sMails() As String = Directory.GetFiles(sMailPath, "*.eml").OrderBy(Function(sName) sName).ToArray()
+        Assert.That(sMails.Length, [Is].EqualTo(2))
+        StringAssert.Contains("orders@vendor.example", File.ReadAllText(sMails(1)))
+        StringAssert.Contains("Total    = EURO 119.79", AttachedOrder(File.ReadAllText(sMails(0))))
         ' The order file was deleted after printing; its text travels in the attachment.
-        Dim iPart As Integer = sMail.IndexOf(vbCrLf & vbCrLf, sMail.IndexOf("EOrder.txt"))
-        Dim sAttached As String = Text.Encoding.UTF8.GetString(Convert.FromBase64String(sMail.Substring(iPart).Split(New String() {"--"}, StringSplitOptions.None)(0).Replace(vbCrLf, "")))
+        Dim sAttached As String = AttachedOrder(File.ReadAllText(sMails(1)))
         StringAssert.Contains("Quantity =      12", sAttached)
         StringAssert.Contains("Total    = EURO 1234.2", sAttached)
         StringAssert.Contains("Country     : Ireland", sAttached)
         StringAssert.Contains("Payment By  : CHEQUE", sAttached)
         StringAssert.Contains("PC Op.System: I DON'T KNOW", sAttached)
-        Assert.That(PrintedSince(sPdfs, "Label Tasks Order"), [Is].True, "no printed copy in /root/PDF")
+        Assert.That(PrintedSince(sPdfs, "EURO 1234.2"), [Is].True, "no printed copy in /root/PDF")
     End Sub
 
     <Test>
