@@ -297,6 +297,8 @@ Public Class LabelDetailsEventsManager
 
                 With InterfaceForm
 
+                    ' Leading spaces are passed over, so " 12.50" reads as "12.50".
+                    .txtPrice.Text = LTrim(.txtPrice.Text)
                     nLen = Len(.txtPrice.Text)
                     ' An empty price is stored as "0.00" and accepted without further checks.
                     If nLen = 0 Then
@@ -379,6 +381,8 @@ Public Class LabelDetailsEventsManager
 
                     'Function to validate the data input for "RS Price"
 
+                    ' Leading spaces are passed over, so " 12.50" reads as "12.50".
+                    .txtRSPrice.Text = LTrim(.txtRSPrice.Text)
                     nLen = Len(.txtRSPrice.Text)
                     ' Same rules as the WS price above, with its own messages.
                     If nLen = 0 Then
@@ -451,6 +455,8 @@ Public Class LabelDetailsEventsManager
 
                 With InterfaceForm
 
+                    ' Leading spaces are passed over, so " 12.50" reads as "12.50".
+                    .txtVAT.Text = LTrim(.txtVAT.Text)
                     nLen = Len(.txtVAT.Text)
                     If nLen = 0 Then
                         .txtVAT.Text = "0.00"

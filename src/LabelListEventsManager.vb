@@ -140,7 +140,12 @@ Public Class LabelListEventsManager
                 Catch myError As System.Exception
                     With MainForm
                         .Cursor = Cursors.Default
+                        ' The rows read so far are shown, and the user is told the list is not whole.
+                        .SelectedLabelsGrid.DataSource = .objListTable
+                        gl_bListEmpty = (.objListTable.Rows.Count = 0)
                     End With
+                    ToggleListControls()
+                    MsgBox("Unable to list all the labels! " & myError.Message, MsgBoxStyle.Exclamation, "Label Tasks")
                 End Try
 
             Case EV_LIST_ADD

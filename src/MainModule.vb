@@ -536,6 +536,7 @@ Module MainModule
             End While
             .AppTimer.Enabled = False
         End With
+        frmTemp.Dispose()
     End Sub
     Public Function bPrevInstance() As Boolean
         Dim iResult As Integer
@@ -721,6 +722,7 @@ Module MainModule
             iFileHandle = FreeFile()
             FileOpen(iFileHandle, sFilename, OpenMode.Output)
             FileClose(iFileHandle)
+            Return True
         Catch excp
             Return False
         End Try
@@ -738,6 +740,7 @@ Module MainModule
             iFileHandle = FreeFile()
             FileOpen(iFileHandle, sFilename, OpenMode.Output)
             FileClose(iFileHandle)
+            Return True
         Catch excp
             Return False
         End Try
@@ -845,11 +848,11 @@ Module MainModule
                 ' loop below waits for that flag file, not only for the process to end.
                 FileOpen(iListFile, gl_sThisAppPath + "SeekLabelDesign.bat", OpenMode.Output)
                 PrintLine(iListFile, "cd \")
-                PrintLine(iListFile, "dir LabelDesign.exe /s > " + gl_sThisAppPath + "SeekResult")
-                PrintLine(iListFile, "echo 1 > " + gl_sThisAppPath + "SeekFinished")
+                PrintLine(iListFile, "dir LabelDesign.exe /s > """ + gl_sThisAppPath + "SeekResult""")
+                PrintLine(iListFile, "echo 1 > """ + gl_sThisAppPath + "SeekFinished""")
                 FileClose(iListFile)
-                ' Launch seek 
-                Shell(gl_sThisAppPath + "SeekLabelDesign.bat", AppWinStyle.Hide, True)
+                ' Launch seek; the paths are quoted, as the install folder may hold a space.
+                Shell("""" + gl_sThisAppPath + "SeekLabelDesign.bat""", AppWinStyle.Hide, True)
                 While Not (bFileExists(gl_sThisAppPath + "SeekFinished"))
                     Application.DoEvents()
                 End While
@@ -901,6 +904,7 @@ Module MainModule
                             frmLabelDesignWait.Dispose()
                             Return False
                         End If
+                        FileClose(iWriteAppFile)
                         gl_sDesignApplicationPath = sChangedPath
                         frmLabelDesignWait.Dispose()
                         Return True
@@ -957,11 +961,11 @@ Module MainModule
             lTraulFile = FreeFile()
             FileOpen(lTraulFile, gl_sThisAppPath + "TraulWinWord.bat", OpenMode.Output)
             PrintLine(lTraulFile, "cd \")
-            PrintLine(lTraulFile, "dir WinWord.exe /s > " + gl_sThisAppPath + "TraulResult.tmp")
-            PrintLine(lTraulFile, "echo 1 > " + gl_sThisAppPath + "FinishedWinWordTraul")
+            PrintLine(lTraulFile, "dir WinWord.exe /s > """ + gl_sThisAppPath + "TraulResult.tmp""")
+            PrintLine(lTraulFile, "echo 1 > """ + gl_sThisAppPath + "FinishedWinWordTraul""")
             FileClose(lTraulFile)
-            ' Launch traul 
-            Shell(gl_sThisAppPath + "TraulWinWord.bat", AppWinStyle.Hide, True)
+            ' Launch traul; the paths are quoted, as the install folder may hold a space.
+            Shell("""" + gl_sThisAppPath + "TraulWinWord.bat""", AppWinStyle.Hide, True)
             While Not (bFileExists(gl_sThisAppPath + "FinishedWinWordTraul"))
                 Application.DoEvents()
             End While

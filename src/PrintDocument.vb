@@ -11,7 +11,7 @@ Public Class PrintDocument
      ByVal lpFile As String, _
      ByVal lpParameters As String, _
      ByVal lpDirectory As String, _
-     ByVal nShowCmd As Long) As Long
+     ByVal nShowCmd As Integer) As IntPtr
 
     'Declare the constants
     Private Const SW_SHOWNORMAL As Integer = 1
@@ -52,7 +52,7 @@ Public Class PrintDocument
                                     sFileToSpool, _
                                     Parameters, _
                                     Directory, _
-                                    lClientArgs)
+                                    lClientArgs).ToInt64()
         'ShellExecute returns a value greater than 32 if successful.
         If lReturnValue <= 32 Then
             SpoolToPrinter = False

@@ -73,6 +73,8 @@ Public Class frmFindLabel
 
         ' Cleared first so that an earlier FIND NEXT click cannot skip past the first match.
         gl_bContinue = 0
+        ' Counts the matches shown, less one: -1 until the first.
+        gl_lSearchFileMax = -1
         If Me.txtSearchText.Text = vbNullString And _
              Me.txtSearchBarcode.Text = vbNullString Then
 
@@ -144,6 +146,7 @@ Public Class frmFindLabel
                                 labellist_eventmanager.ListEventsManager(gl_hMainFormHandle, EV_LIST_SELECT)
                                 Me.Focus()
                                 Me.buttFindNext.Enabled = True
+                                gl_lSearchFileMax = gl_lSearchFileMax + 1
                                 ' Pumps messages so that FIND NEXT and CANCEL clicks are handled
                                 ' while this handler is still running. The scan stays paused on
                                 ' this match until one of them sets its flag.
@@ -173,6 +176,7 @@ Public Class frmFindLabel
                             labellist_eventmanager.ListEventsManager(gl_hMainFormHandle, EV_LIST_SELECT)
                             Me.Focus()
                             Me.buttFindNext.Enabled = True
+                            gl_lSearchFileMax = gl_lSearchFileMax + 1
                             Do While gl_bContinue = False And bCancelClicked = False
                                 System.Windows.Forms.Application.DoEvents()
 
@@ -203,6 +207,7 @@ Public Class frmFindLabel
                         labellist_eventmanager.ListEventsManager(gl_hMainFormHandle, EV_LIST_SELECT)
                         Me.Focus()
                         Me.buttFindNext.Enabled = True
+                        gl_lSearchFileMax = gl_lSearchFileMax + 1
                         Do While gl_bContinue = False And bCancelClicked = False
                             System.Windows.Forms.Application.DoEvents()
 
@@ -217,8 +222,9 @@ Public Class frmFindLabel
                 End If
             Next j
 
-            If j = gl_lMasterFileMax Then
-                If lTextSearchFound = True Then
+            ' The scan ran to its end, one past the last record.
+            If j = gl_lMasterFileMax + 1 Then
+                If gl_lSearchFileMax >= 0 Then
 
                     k = MsgBox("No More Matches Found!", 48 + MsgBoxStyle.OkOnly, "Label Tasks")
                 Else

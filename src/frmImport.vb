@@ -261,6 +261,14 @@ Public Class frmImport
                 For lLen = 0 To 10
                     Input(l_activeFile, s(lLen))
                 Next lLen
+                ' Columns beyond the eleventh are joined onto s(10), as when counting, so the next
+                ' record starts at its own first column.
+                For lLen = 1 To lMaxOffset
+                    Input(l_activeFile, sImportData)
+                    If Microsoft.VisualBasic.Len(sImportData) > 0 Then
+                        s(10) = s(10) & sImportData.Trim(" ")
+                    End If
+                Next
                 ' The slot is claimed before validation; a rejected row gives it back, so the next
                 ' row overwrites it.
                 gl_lMasterFileMax = gl_lMasterFileMax + 1
@@ -385,9 +393,10 @@ Public Class frmImport
                     ' A non-numeric or empty label type defaults to 3 while the row is still
                     ' valid, and is stored below as "4".
                     If bValidRec = True And Not IsNumeric(s(6)) Then s(6) = "3"
-                    ' Label types outside 0 to 3 reject the row without writing a line to the
-                    ' problem file.
-                    If CDbl(Val(s(6))) < 0 Or CDbl(Val(s(6))) > 3 Then
+                    ' Label types outside 0 to 3 reject the row with a line in the problem file.
+                    If bValidRec = True And (CDbl(Val(s(6))) < 0 Or CDbl(Val(s(6))) > 3) Then
+                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column E - Label Type Invalid")
+                        bDoHeader = True
                         bValidRec = False
                     End If
 
@@ -480,6 +489,8 @@ Public Class frmImport
             Reset()      'needed to reset the file I/O subsystem
             gl_bChangesMade = True
         Catch e1 As Exception
+            ' Closes the import file and the problem file, so a later import can open them.
+            Reset()
             MsgBox("Unable to successfully import information!", 48, "Unsuccessful Import")
             MsgBox(e1.Message)
             Return False

@@ -128,10 +128,8 @@ Partial Public Class frmLabelTasks
                 gl_sFileName = gl_sLaunchFile
                 If fileIO.bFileManager(Me, LOAD_OP, MASTER_FILE, gl_sFileName) = False Then
                     lTmp = MsgBox("Could Not Open File " & gl_sFileName, MsgBoxStyle.Critical, "Label Tasks")
-                    ' This Return skips setting ProductPicture.Visible, so the picture stays
-                    ' hidden after a failed launch load. An exception instead falls through to the
-                    ' end and shows it.
-                    Return
+                    ' Leaves the file steps but still shows the product picture below.
+                    Exit Try
                 End If
                 obj.bLabelDetailsManager(Me, EV_FILEOPEN)
 
@@ -147,6 +145,7 @@ Partial Public Class frmLabelTasks
                 gl_sLastAccessedPath = Mid(gl_sFileName, 1, iLastEndChar)
             Catch exp As Exception
                 'File has gone??
+                lTmp = MsgBox("Could Not Open File " & gl_sFileName, MsgBoxStyle.Critical, "Label Tasks")
             End Try
         End If
         ' Set the product image Visible now that the main window is shown
@@ -174,7 +173,7 @@ Partial Public Class frmLabelTasks
 
     Private Sub mnuFileSaveAs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileSaveAs.Click
         Dim lTmp As Long = 0
-        Dim sCurrentFileName As String = Nothing
+        Dim sCurrentFileName As String = gl_sFileName
 
         Dim sFileName As String = Nothing
         Dim fileIO As New FileIO
@@ -201,8 +200,7 @@ Partial Public Class frmLabelTasks
                 If Len(sFileName) > 0 And UCase(sFileName) <> "*.LAB" And UCase(Microsoft.VisualBasic.Right(sFileName, 4)) = ".LAB" Then
                     If fileIO.bFileManager(Me, SAVE_OP, MASTER_FILE, sFileName) = False Then
                         lTmp = MsgBox("Could Not Save File " & sFileName, MsgBoxStyle.Critical, "Label Tasks")
-                        ' sCurrentFileName is never assigned in this method, so a failed save
-                        ' leaves gl_sFileName as Nothing.
+                        ' A failed save keeps the name of the open file.
                         gl_sFileName = sCurrentFileName
                         Return
                     End If
@@ -352,9 +350,8 @@ Partial Public Class frmLabelTasks
             If objEvent.bLabelDetailsManager(Me, EV_VALIDATE_ENTRY2) Then
                 objListEvent.UpdateSummaryPanel(Me)
                 butt_Add.Enabled = True
-                ' Both options lead to txtPackSize. Only when neither is checked does focus go to
-                ' ComboType.
-                If mnuOptionsUnitPricing.Checked Then
+                ' txtPackSize comes next while it is shown; otherwise focus goes to ComboType.
+                If mnuOptionsUnitPricing.Checked And mnuOptionsPackSize.Checked Then
                     txtPackSize.Focus()
                 ElseIf mnuOptionsPackSize.Checked Then
                     txtPackSize.Focus()
@@ -556,12 +553,13 @@ Partial Public Class frmLabelTasks
             Return
         End If
 
-        ' Yes saves through Save As and then carries on, even if that dialog is dismissed. No
-        ' carries on without saving. Only Cancel stops the new file.
+        ' Yes saves through Save As and carries on once it has saved. No carries on without
+        ' saving. Cancel, or a Save As dismissed or failed, stops the new file.
         If gl_bFileOpen = True And gl_bChangesMade = True Then
             lTmp = MsgBox("Do You Wish To Save Currently Open File?", vbYesNoCancel, "Label Tasks")
             If lTmp = vbYes Then
                 mnuFileSaveAs_Click(Me, e)
+                If gl_bChangesMade Then Return
             End If
             If lTmp = vbCancel Then
                 Return
@@ -600,6 +598,8 @@ Partial Public Class frmLabelTasks
 
             If lTmp = vbYes Then
                 mnuFileSaveAs_Click(Me, e)
+                ' A Save As dismissed or failed keeps the changes, and no other file is opened.
+                If gl_bChangesMade Then Return
             End If
             If lTmp = vbCancel Then
                 Return
@@ -673,9 +673,10 @@ Partial Public Class frmLabelTasks
             If lTmp = vbCancel Then
                 Return
             End If
-            ' Closing goes on after Yes whatever the result of the save.
+            ' Closing goes on after Yes only once the save is done.
             If lTmp = vbYes Then
                 mnuFileSave_Click(Me, e)
+                If gl_bChangesMade Then Return
             End If
         End If
 

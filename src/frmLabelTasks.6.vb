@@ -106,6 +106,7 @@ Partial Public Class frmLabelTasks
         ' gl_lMasterFileMax is -1 when the list is empty.
         If gl_lMasterFileMax < 0 Then
             lListmaximum = MsgBox("You must add something to the list before searching!", MsgBoxStyle.Exclamation, "Label Tasks")
+            frmFind.Dispose()
             Exit Sub
         Else
             frmFind.ShowDialog()
@@ -187,8 +188,8 @@ Partial Public Class frmLabelTasks
             End If
 
             ' This runs only after a drag that reached an edge. It finds the first selected row,
-            ' then the highest selected row after it, and unselects from that row to the end of
-            ' the list before making it the current row.
+            ' then the highest selected row after it, and unselects the rows after that one to the
+            ' end of the list before making it the current row.
             If pb_bPageDownSelectOccurred = True Then
                 For lLoopCounter = 0 To gl_lMasterFileMax
                     If objGrid.IsSelected(lLoopCounter) Then
@@ -204,7 +205,7 @@ Partial Public Class frmLabelTasks
                 Next
 
                 If lLastSelect < gl_lMasterFileMax And lLastSelect >= 0 Then
-                    For lLoopCounter = lLastSelect To gl_lMasterFileMax
+                    For lLoopCounter = lLastSelect + 1 To gl_lMasterFileMax
                         If objGrid.IsSelected(lLoopCounter) Then
                             objGrid.UnSelect(lLoopCounter)
                         End If
@@ -469,7 +470,6 @@ Partial Public Class frmLabelTasks
         If gl_lMasterFileMax >= 0 Then
             ' The shared list window reads gl_iListWindowContext to know it is showing a preview.
             gl_iListWindowContext = gl_iPreviewContext
-            gl_bObjLabelListTableInitialised = False
             frmPreview.ShowDialog()
             ' The list shows the print marks ticked in the preview.
             objListEvents.ListEventsManager(Me, EV_LIST_INITIALISE)
@@ -523,6 +523,7 @@ Partial Public Class frmLabelTasks
         ' open file just returns silently.
         If gl_lMasterFileMax < 0 And gl_bFileOpen = True Then
             MsgBox("You must add something to the list before searching!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Label Tasks")
+            frmFind.Dispose()
             Exit Sub
         End If
 
@@ -531,6 +532,8 @@ Partial Public Class frmLabelTasks
             butt_FindLabel.Enabled = False 'use for preventing locking during full control
             frmFind.ShowDialog()
             butt_FindLabel.Enabled = True 'use for preventing locking during full control
+            frmFind.Dispose()
+        Else
             frmFind.Dispose()
         End If
     End Sub

@@ -470,7 +470,7 @@ Partial Public Class frmLabelTasks
 #Region "CONTEXT MENU ITEMS SECTION"
 	
 	Private Function bDataViewStillHasFocus() As Boolean
-		If txtProductCode.Focus Or txtProductName.Focus Or txtPrice.Focus Or txtPackSize.Focus Or txtQuantityToPrint.Focus Then
+		If txtProductCode.Focused Or txtProductName.Focused Or txtPrice.Focused Or txtPackSize.Focused Or txtQuantityToPrint.Focused Then
 			Return True
 		Else
 			Return False
@@ -796,6 +796,7 @@ Partial Public Class frmLabelTasks
 				If pb_bHelpMessageOccurred = False And gl_bFileOpen = True Then
 					frmIntroHelp = New frmHelpIntro
 					frmIntroHelp.ShowDialog()
+					frmIntroHelp.Dispose()
 					pb_bHelpMessageOccurred = True
 				End If
 			End If

@@ -105,6 +105,9 @@ Public Class frmListWindow
       objLabelListColumn.MaxLength = 1
       objLabelListTable.Columns.Add(objLabelListColumn)
 
+    Else
+      ' The rows of an earlier list go, so that each label is listed once.
+      objLabelListTable.Clear()
     End If
 
     ' Detached while rows are added, so the grid does not react to each new row.
@@ -220,7 +223,7 @@ Public Class frmListWindow
 
           'unselect items after last selected item
           If ll_lTmp < gl_lMasterFileMax And ll_lTmp >= 0 Then
-            For ll_Ctr = ll_lTmp To gl_lMasterFileMax
+            For ll_Ctr = ll_lTmp + 1 To gl_lMasterFileMax
               If .IsSelected(ll_Ctr) Then .UnSelect(ll_Ctr)
             Next ll_Ctr
           End If
@@ -605,7 +608,6 @@ Public Class frmListWindow
     ' Sorts the array in place across the full range, then rebuilds the rows from the new order.
     objLabelQuicksort.Sort(gl_sMasterFileArray, 0, gl_lMasterFileMax)
 
-    gl_bObjLabelListTableInitialised = False
     RefreshList()
 
   End Sub

@@ -19,6 +19,10 @@ Public Class frmMerge
     ''' Max row index captured at load, used when Cancel is clicked during the merge.
     ''' </summary>
     Public pb_lOriginalFileMax As Long
+    ''' <summary>
+    ''' gl_bChangesMade captured at load, put back when Cancel is clicked during the merge.
+    ''' </summary>
+    Public pb_bOriginalChangesMade As Boolean
     Public pb_bCancelClicked As Boolean = False
     ''' <summary>
     ''' 0 means the duplicate panel is still waiting. 1 is Replace, 2 is Add and 3 is Skip.
@@ -52,6 +56,7 @@ Public Class frmMerge
 
         'Save the existing master file limit so that we can restore if ESC is pressed. Also znull master backup file.
         pb_lOriginalFileMax = gl_lMasterFileMax
+        pb_bOriginalChangesMade = gl_bChangesMade
 
         ' ReDim discards the earlier contents, and the loop below empties every cell up to the
         ' baseline.
@@ -73,6 +78,7 @@ Public Class frmMerge
             Catch ex As Exception
                 MsgBox("Not enough memory to complete this operation, open file is too large!", vbCritical + vbOKOnly, "Insufficent Memory To Merge!")
                 Me.Close()
+                Exit Sub
             End Try
         End If
 
@@ -229,6 +235,8 @@ Public Class frmMerge
                     'Check if any values in the source file match the backup dest file.
                     For lSourceRowCnt = 0 To gl_lMasterFileMax
                         Application.DoEvents()
+                        ' Cancel during the merge: its click has put the open list back.
+                        If pb_bCancelClicked = True Then Return False
 
                         bDuplicate = False
 
@@ -251,6 +259,7 @@ Public Class frmMerge
                                     End While
                                     If pb_bCancelClicked = True Then
                                         Me.Close()
+                                        Return False
                                     End If
                                     DuplicatePanel.Visible = False
                                     'See what if clicked: 1 = replace, 2 = add, 3 cancel.
@@ -321,9 +330,6 @@ Public Class frmMerge
                     Next lSourceRowCnt
                 End If
 
-                ' Cancel while a duplicate waits: only the original rows go back.
-                If pb_bCancelClicked = True Then lDuplicateRowCnt = 0
-
                 'Move the backup array data and appended data back into the main array:
                 For lSourceRowCnt = 0 To pb_lBackupMasterMax + lDuplicateRowCnt
                     For lBackupMasterFileRowCnt = 0 To 12
@@ -370,12 +376,16 @@ Public Class frmMerge
     End Sub
 
     Private Sub buttCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles buttCancel.Click
+        Dim objListEvents As New LabelListEventsManager
         pb_bCancelClicked = True
         'If we are in the merge state and the user decides to click cancel
         'then let's quit and re-establish the file to its original state:
         If pb_iState = 1 Then
-            ' Restores the max saved at load, so the open file keeps its original row count.
+            ' Restores the max saved at load, then the rows from the snapshot that the merge
+            ' took first, and the change flag as it was at load.
             gl_lMasterFileMax = pb_lOriginalFileMax
+            objListEvents.bInstigateUndoAction()
+            gl_bChangesMade = pb_bOriginalChangesMade
         End If
         Me.Close()
     End Sub

@@ -27,10 +27,12 @@ Public Class frmOrderDetails
             Catch ex As Exception
                 [MsgBox]("Could not access Order document, please try again later!", [MsgBoxStyle].Exclamation, "Order Document")
                 Me.Close()
+                Exit Sub
             End Try
         Else
             [MsgBox]("Could not locate File : OrderDetails.rtf, we strongly suggest that you reinstall Label Tasks evaluation software.", [MsgBoxStyle].Critical, "Label Tasks")
             Me.Close()
+            Exit Sub
         End If
         ' Hidden, repainted and shown again so the window is fully drawn once the document is in
         ' place.

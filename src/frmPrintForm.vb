@@ -48,6 +48,7 @@ Public Class frmPrintForm
                 pd.Print()
             Finally
                 streamToPrint.Close()
+                printFont.Dispose()
             End Try
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -76,9 +77,8 @@ Public Class frmPrintForm
                StringFormat())
             count += 1
         End While
-        ' A non-null last line means the page filled before the file ended, so another page is
-        ' requested.
-        If Not line Is Nothing Then
+        ' Another page is requested only while the file has more to print.
+        If Not line Is Nothing And streamToPrint.Peek() >= 0 Then
             ev.HasMorePages = True
         Else
             ev.HasMorePages = False

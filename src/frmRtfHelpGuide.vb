@@ -70,6 +70,7 @@ Public Class frmRtfHelpGuide
         Catch eX As Exception
             MsgBox("Unable to access Help document, please try again later.", MsgBoxStyle.Exclamation, "Document unavailable")
             Me.Close()
+            Exit Sub
         End Try
 
 

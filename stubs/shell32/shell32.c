@@ -11,8 +11,8 @@
 #include <unistd.h>
 #include <sys/wait.h>
 
-int64_t ShellExecuteA(void *hwnd, const char *lpOperation, const char *lpFile,
-                      const char *lpParameters, const char *lpDirectory, int64_t nShowCmd)
+intptr_t ShellExecuteA(void *hwnd, const char *lpOperation, const char *lpFile,
+                       const char *lpParameters, const char *lpDirectory, int nShowCmd)
 {
     pid_t pid;
     int status;

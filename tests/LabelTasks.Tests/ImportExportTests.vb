@@ -73,7 +73,8 @@ Public Class ImportExportTests
             "2,3.456,,B2,,,1,0,,CK1,Carrot Cake",
             "0.99,1.49,,C3,,,.,0,,DM1,Dark Chocolate",
             "3.10,4,,D4,,,3,5,,EG1,""Eggs, Free Range""",
-            "1,1,,,,,,,,FL1,Flour")
+            "1,1,,,,,,,,FL1,Flour",
+            "1,1,,,,,7,,,GH1,Ginger")
         Using d As DialogAnswerer = ImportFile(sFile, "No")
             frmMain.mnuToolsImport.PerformClick()
             Application.DoEvents()
@@ -95,7 +96,8 @@ Public Class ImportExportTests
         Assert.That(sProblems, Has.Some.EqualTo("Row( 2) Column A - WS Price Not Provided Or Invalid"))
         Assert.That(sProblems, Has.Some.EqualTo("Row( 3) Column B - RS Price Invalid, must have two decimal places"))
         Assert.That(sProblems, Has.Some.EqualTo("Row( 4) Column E - Label Type Invalid"))
-        Assert.That(sProblems.Where(Function(s) s.StartsWith("Row(")).Count(), [Is].EqualTo(3))
+        Assert.That(sProblems, Has.Some.EqualTo("Row( 7) Column E - Label Type Invalid"))
+        Assert.That(sProblems.Where(Function(s) s.StartsWith("Row(")).Count(), [Is].EqualTo(4))
     End Sub
 
     <Test>
@@ -112,7 +114,18 @@ Public Class ImportExportTests
         Assert.That(gl_lMasterFileMax, [Is].EqualTo(-1))
         Assert.That(gl_bListEmpty, [Is].True)
 
-        sFile = WriteCsv("1.5,2,5012345678900,A12,010124,310124,0,17.5,6 x 1L,AJ001,Organic Apple Juice")
+        ' a last row cut short ends the import with a message
+        sFile = WriteCsv("1.5,2,5012345678900,A12,010124,310124,0,17.5,6 x 1L,AJ001,Organic Apple Juice", "2,3")
+        Using d As DialogAnswerer = ImportFile(sFile, "OK", "OK")
+            d.OnForm(Of frmImport)(Sub(f) Later(f, f.butt_CancelAction), Function(f) f.butt_NextAction.Enabled)
+            frmMain.mnuToolsImport.PerformClick()
+            Application.DoEvents()
+            Assert.That(d.Pending, [Is].EqualTo(0), String.Join(" | ", d.Messages))
+            Assert.That(d.Messages(1), [Is].EqualTo("Unable to successfully import information!"))
+        End Using
+
+        ' a comma after the last column, on every row
+        sFile = WriteCsv("1.5,2,5012345678900,A12,010124,310124,0,17.5,6 x 1L,AJ001,Organic Apple Juice,", "2,3,,B1,,,1,0,,BB1,Brown Bread,")
         Using d As DialogAnswerer = ImportFile(sFile, "OK")
             frmMain.mnuToolsImport.PerformClick()
             Application.DoEvents()
@@ -125,7 +138,7 @@ Public Class ImportExportTests
             Application.DoEvents()
             Assert.That(d.Messages, [Is].EqualTo(New String() {"You must open a New label file before Importing information."}))
         End Using
-        Assert.That(GridDescriptions(), [Is].EqualTo(New String() {"Organic Apple Juice"}))
+        Assert.That(GridDescriptions(), [Is].EqualTo(New String() {"Organic Apple Juice", "Brown Bread"}))
     End Sub
 
     ''' <summary>Tools > Export to this file; returns the export window's status line.</summary>

@@ -82,6 +82,11 @@ Public Class LabelFileTests
         Assert.That(Directory.GetFiles(sWorkPath, "shop*"), [Is].Empty)
         Assert.That(gl_bChangesMade, [Is].True)
         Assert.That(frmMain.Text, Does.StartWith("Label Tasks 1.3"))
+        ' Yes to saving before New, Open or Close, then a dismissed dialog: the list stays open
+        For Each item As MenuItem In {frmMain.mnuFileNew, frmMain.mnuFileOpen, frmMain.mnuFileClose}
+            Assert.That(Answered(Sub(d) d.Press("Yes").CancelFile(), AddressOf item.PerformClick), Has.Count.EqualTo(1))
+        Next
+        Assert.That(Labels().Count & "|" & gl_bFileOpen & "|" & gl_bChangesMade, [Is].EqualTo("3|True|True"))
     End Sub
 
     <Test>
@@ -134,6 +139,13 @@ Public Class LabelFileTests
         Assert.That(Labels(), [Is].EqualTo(New String() {"Apples, Red", "Brown Bread", "Cheese"}))
         Assert.That(frmMain.Text, [Is].EqualTo("[shop.LAB" & TITLE_END))
         Assert.That(Open("broken.LAB", Sub(d) d.Press("OK")), [Is].EqualTo(New String() {"Could Not Open File " & sWorkPath & "broken.LAB"}))
+        ' a label whose stored type is not one of the list's: the labels before it are listed, and the user told
+        Dim sLines As String() = File.ReadAllLines(sWorkPath & "shop.LAB")
+        sLines(1 + 13 + 4) = "7"
+        File.WriteAllLines(sWorkPath & "odd.LAB", sLines)
+        Assert.That(Open("odd.LAB", Sub(d) d.Press("OK")).Single(), Does.StartWith("Unable to list all the labels!"))
+        Assert.That(GridDescriptions(), [Is].EqualTo(New String() {"Apples, Red"}))
+        Assert.That(frmMain.SelectedLabelsGrid.DataSource, [Is].SameAs(frmMain.objListTable))
     End Sub
 
     ''' <summary>Opens a new main window as Main does when the program is started with this argument.</summary>
@@ -284,8 +296,8 @@ Public Class LabelFileTests
         Return f.Text.StartsWith("Merge Label File - [")
     End Function
 
-    ''' <summary>File > Merge of sName: chooses the option, answers each duplicate with the button named (Cancel too), then merges.</summary>
-    Private Function Merge(ByVal sName As String, ByVal bWholeFile As Boolean, ByVal sDuplicateAnswers() As String, Optional ByVal listWindow As Action(Of frmListWindow) = Nothing, Optional ByVal bFinish As Boolean = True) As List(Of String)
+    ''' <summary>File > Merge of sName: chooses the option, answers each duplicate with the button named (Cancel too), then presses sFinish (Merge or Cancel; "" for none).</summary>
+    Private Function Merge(ByVal sName As String, ByVal bWholeFile As Boolean, ByVal sDuplicateAnswers() As String, Optional ByVal listWindow As Action(Of frmListWindow) = Nothing, Optional ByVal sFinish As String = "Merge") As List(Of String)
         Return Answered(Sub(d)
                             d.ChooseFile(sWorkPath & sName)
                             d.OnForm(Of frmMerge)(Sub(f)
@@ -297,7 +309,7 @@ Public Class LabelFileTests
                             For Each sButton As String In sDuplicateAnswers
                                 d.OnForm(Of frmMerge)(Sub(f) DialogAnswerer.ClickButton(f, sButton), Function(f) f.DuplicatePanel.Visible)
                             Next
-                            If bFinish Then d.OnForm(Of frmMerge)(Sub(f) Later(f, f.buttNext), Function(f) f.lblFinishMessage.Visible And f.buttNext.Enabled)
+                            If sFinish <> "" Then d.OnForm(Of frmMerge)(Sub(f) Later(f, If(sFinish = "Merge", f.buttNext, f.buttCancel)), Function(f) f.lblFinishMessage.Visible And f.buttNext.Enabled)
                         End Sub, AddressOf frmMain.mnuFileMerge.PerformClick)
     End Function
 
@@ -351,7 +363,8 @@ Public Class LabelFileTests
 
     <Test>
     Public Sub MergeCancelledAtAnyStepLeavesTheOpenListAsItWas()
-        MakeMergeFile("more.LAB", "Apples, Red|5012345678900", "Figs")
+        MakeMergeFile("more.LAB", "Apples, Red|5012345678900", "Cheese", "Figs", "Grapes", "Honey")
+        SaveAs("shop.LAB")
         Dim sBefore As List(Of String) = Labels()
         Assert.That(Answered(Sub(d) d.CancelFile(), AddressOf frmMain.mnuFileMerge.PerformClick), [Is].Empty)
         Answered(Sub(d)
@@ -362,12 +375,16 @@ Public Class LabelFileTests
         Merge("more.LAB", False, {}, Sub(f)
                                          f.buttSelectAll.PerformClick()
                                          f.buttCancel.PerformClick()
-                                     End Sub, False)
+                                     End Sub, "")
         Assert.That(Labels(), [Is].EqualTo(sBefore))
-        Merge("more.LAB", True, {"Cancel"}, Nothing, False)
+        ' Cancel at the second duplicate, after replacing the first; then Cancel once merged
+        Merge("more.LAB", True, {"Replace", "Cancel"}, Nothing, "")
         Assert.That(Labels(), [Is].EqualTo(sBefore))
         Assert.That(GridDescriptions().Take(3), [Is].EqualTo(sBefore))
-        Assert.That(gl_sMasterFileArray(1, 0), [Is].EqualTo("1.25"))
+        Assert.That(gl_sMasterFileArray(1, 0) & "|" & gl_bChangesMade, [Is].EqualTo("1.25|False"))
+        Merge("more.LAB", True, {"Replace", "Add"}, Nothing, "Cancel")
+        Assert.That(Labels(), [Is].EqualTo(sBefore))
+        Assert.That(gl_sMasterFileArray(1, 0) & "|" & gl_bChangesMade, [Is].EqualTo("1.25|False"))
     End Sub
 
     <Test>

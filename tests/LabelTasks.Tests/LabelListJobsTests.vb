@@ -136,9 +136,11 @@ Public Class LabelListJobsTests
         Assert.That(frmMain.txtQuantityToPrint.Text, [Is].Empty)
         Assert.That(gl_lMasterFileMax, [Is].EqualTo(-1))
         Assert.That(d.Messages, [Is].EqualTo({"You Must Enter Product Name!", "Invalid WS Price Entry! Price Must Have 2 Decimal Places!", "WS Price Too Large, Must Be 999.99 or Less!", "Invalid RS Price Entry! Price Must Have 2 Decimal Places!", "VAT Too Large, Must Be 99.99 or Less!", "Promo Start must be numeric, like this : 150604", "You must select a Label Type before Adding!", "Whole numbers between 1 and 99 are only accepted for quantity values!"}))
-        AddLabel("Tea", "12", 1)
+        frmMain.txtRSPrice.Text = " 3.00"
+        frmMain.txtVAT.Text = " 17.50"
+        AddLabel("Tea", " 12", 1)                        ' leading spaces are passed over
         Assert.That(gl_lMasterFileMax, [Is].EqualTo(0))
-        Assert.That(gl_sMasterFileArray(1, 0), [Is].EqualTo("12.00"))
+        Assert.That(gl_sMasterFileArray(1, 0) & "|" & gl_sMasterFileArray(12, 0) & "|" & gl_sMasterFileArray(3, 0), [Is].EqualTo("12.00|3.00|17.50"))
     End Sub
 
     <Test>
@@ -259,7 +261,7 @@ Public Class LabelListJobsTests
                                   End Sub, Function(f) f.buttFindNext.Enabled)
         frmMain.butt_FindLabel.PerformClick()
         Assert.That(found, [Is].EqualTo({"1:Apple Juice", "3:Apple Pie", "1:Apple Juice"}))
-        Assert.That(d.Messages(0), [Is].EqualTo("You Must Supply one or more of the following : Description or Barcode!"))
+        Assert.That(d.Messages, [Is].EqualTo({"You Must Supply one or more of the following : Description or Barcode!", "No More Matches Found!"}))
         Assert.That(d.Pending, [Is].EqualTo(0))
     End Sub
 
