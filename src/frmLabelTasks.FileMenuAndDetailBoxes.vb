@@ -30,15 +30,7 @@ Partial Public Class frmLabelTasks
     Public objListTable As DataTable = New DataTable("ObjectListTable")
     Dim iObjRef As Int64 = 0
     Dim iRegRef As Int64 = 0
-    ''' <summary>
-    ''' The bounds are inclusive, so this holds 201 by 6 values, indexes 0 to 200 and 0 to 5.
-    ''' </summary>
     Dim regArray(200, 5) As Int64
-
-#Region " Defined Catagories Code "
-
-
-#End Region
 
     Dim bAllowPopupOfGridContext As Boolean = False
     Dim iUnitMeasureIndex As Int32 = 0
@@ -503,7 +495,7 @@ Partial Public Class frmLabelTasks
 
     Private Sub txtQuantityToPrint_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQuantityToPrint.TextChanged
         Dim cnt As Integer = 0
-        Dim butPressed As Boolean = False
+        Dim bRejectQuantity As Boolean = False
         ' Validity check as we go for Price (whatever type) and Version
         If Not IsNumeric(txtQuantityToPrint.Text) And Len(txtQuantityToPrint.Text) > 0 Then
             MsgBox("Only Numbers In Quantity To Print!", MsgBoxStyle.Exclamation, "Wrong Entry")
@@ -512,16 +504,16 @@ Partial Public Class frmLabelTasks
         ' Val gives 0 for empty or non-numeric text, so 0 passes here. Example: "150" is cleared,
         ' "0" is kept. The Leave handler later turns 0 into 1.
         If Val(txtQuantityToPrint.Text) < 0 Or Val(txtQuantityToPrint.Text) > 99 Then
-            butPressed = True
+            bRejectQuantity = True
         End If
 
         ' Any decimal point rejects the value, so "2.5" and "5." are both cleared.
         For cnt = 1 To Len(txtQuantityToPrint.Text)
             If Mid(txtQuantityToPrint.Text, cnt, 1) = "." Then
-                butPressed = True : Exit For
+                bRejectQuantity = True : Exit For
             End If
         Next
-        If butPressed = True Then
+        If bRejectQuantity = True Then
             MsgBox("Whole numbers between 1 and 99 are only accepted for quantity values!", MsgBoxStyle.Exclamation, "Quantity Not Acceptable")
             ' Setting the text raises TextChanged again with empty text. That passes every check,
             ' so the message shows only once.

@@ -2,17 +2,7 @@ Partial Public Class frmLabelTasks
     Inherits System.Windows.Forms.Form
 #Region " Windows Form Designer generated code "
 
-	''' <summary>
-	''' WithEvents means assigning a new control to any of these fields moves every Handles-bound
-	''' handler to it and detaches the old instance. This Forms Timer raises Tick on the UI thread,
-	''' so its handler may touch controls directly.
-	''' </summary>
 	Public WithEvents AppTimer As System.Windows.Forms.Timer
-    ''' <summary>
-    ''' DataGrid is the older grid control, not DataGridView; its binding and styling members
-    ''' differ. Being Public, it is reachable from other assemblies, so renaming or retyping it can
-    ''' break outside callers.
-    ''' </summary>
     Public WithEvents SelectedLabelsGrid As System.Windows.Forms.DataGrid
     Public WithEvents Label4 As System.Windows.Forms.Label
     Public WithEvents Label2 As System.Windows.Forms.Label

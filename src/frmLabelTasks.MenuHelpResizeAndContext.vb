@@ -2,9 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System
-Imports System.Data
 Imports Microsoft.VisualBasic
-Imports System.IO
 
 Partial Public Class frmLabelTasks
 	Inherits System.Windows.Forms.Form
@@ -804,34 +802,34 @@ Partial Public Class frmLabelTasks
 	End Sub
 	
 	Private Sub help00_appear(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles help00.VisibleChanged
-		Dim xCount As Long
-		Dim objCurrentTop As Integer
-		Dim objOriginalTop As Integer
+		Dim lBounce As Long
+		Dim iCurrentTop As Integer
+		Dim iOriginalTop As Integer
 		
-		xCount = 0
-		objCurrentTop = 0
-		objOriginalTop = 0
+		lBounce = 0
+		iCurrentTop = 0
+		iOriginalTop = 0
 		
 		' VisibleChanged also fires on hiding, so the bounce runs only when the arrow appears.
 		' Moving Top does not raise this event again.
 		If help00.Visible = True Then
-			objCurrentTop = help00.Top
-			objOriginalTop = objCurrentTop
+			iCurrentTop = help00.Top
+			iOriginalTop = iCurrentTop
 			
-			For xCount = 1 To 2
+			For lBounce = 1 To 2
 				Call WaitEvent(50)
-				objCurrentTop = objCurrentTop - 20
-				help00.Top = objCurrentTop
+				iCurrentTop = iCurrentTop - 20
+				help00.Top = iCurrentTop
 				
 				Call WaitEvent(50)
-				objCurrentTop = objCurrentTop + 20
-				help00.Top = objCurrentTop
+				iCurrentTop = iCurrentTop + 20
+				help00.Top = iCurrentTop
 				
-			Next xCount
+			Next lBounce
 			
 			' The loop ends back at the starting value, but the original Top is set again so the
 			' arrow always rests where it started.
-			help00.Top = objOriginalTop
+			help00.Top = iOriginalTop
 		End If
 		
 	End Sub

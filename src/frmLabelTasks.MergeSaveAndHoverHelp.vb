@@ -2,22 +2,11 @@ Option Strict Off
 Option Explicit On 
 
 Imports VB = Microsoft.VisualBasic
-Imports System.Drawing
-Imports System.Drawing.Printing
-Imports System.Runtime.InteropServices
-Imports System.IO
-Imports System.ComponentModel
-Imports System.Math
-Imports System.Messaging
-Imports System.ServiceProcess
 
 
 Partial Public Class frmLabelTasks
 	Inherits System.Windows.Forms.Form
 	
-	#Region " Windows Form Designer generated code "
-	
-	#End Region
 	
 	
 	
@@ -346,15 +335,15 @@ Partial Public Class frmLabelTasks
 		Dim sFileName As String
 		Dim lResponse As Long
 		Dim lIterate2 As Long
-		Dim lIterate3 As Long
-		Dim lIterIndex As Long
-		Dim iFileHandling As FileIO
+		Dim lCharPos As Long
+		Dim lLastSeparatorPos As Long
+		Dim objFileIO As FileIO
 		
 		lResponse = 0
 		lIterate2 = 0
-		lIterate3 = 0
-		lIterIndex = 0
-		iFileHandling = New FileIO
+		lCharPos = 0
+		lLastSeparatorPos = 0
+		objFileIO = New FileIO
 		Dim clsDetailsManager As New LabelDetailsEventsManager
 		
 		' Same guard as merge: unsaved Label Details block the save.
@@ -383,7 +372,7 @@ Partial Public Class frmLabelTasks
 						
 						' On failure the method exits before UpdateFileName, so the shown file
 						' name is left as it was.
-						If iFileHandling.bFileManager(Me, SAVE_OP, MASTER_FILE, sFileName) = False Then
+						If objFileIO.bFileManager(Me, SAVE_OP, MASTER_FILE, sFileName) = False Then
 							
 							lResponse = MsgBox("Could Not Save File " & sFileName, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Label Tasks")
 							Exit Sub
@@ -398,7 +387,7 @@ Partial Public Class frmLabelTasks
 					'if we get a result from our dialog...
 					If (Not (Strings.Left(sFileName, 1) = "*")) And (Strings.Right(UCase(sFileName), 4) = ".LAB") And (Len(sFileName) > 0) Then
 						
-						If iFileHandling.bFileManager(Me, SAVE_OP, MASTER_FILE, sFileName) = False Then
+						If objFileIO.bFileManager(Me, SAVE_OP, MASTER_FILE, sFileName) = False Then
 							
 							lResponse = MsgBox("Could Not Save File " & sFileName, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Label Tasks")
 							Exit Sub
@@ -414,7 +403,7 @@ Partial Public Class frmLabelTasks
 				
 				
 				'SAVE current file
-				If (VB.Len(gl_sFileName) > 0) And (UCase(Strings.Right(gl_sFileName, 4)) = ".LAB") And iFileHandling.bFileManager(Me, SAVE_OP, MASTER_FILE, gl_sFileName) = False Then
+				If (VB.Len(gl_sFileName) > 0) And (UCase(Strings.Right(gl_sFileName, 4)) = ".LAB") And objFileIO.bFileManager(Me, SAVE_OP, MASTER_FILE, gl_sFileName) = False Then
 					' Reached when the name ends in .LAB and the save returned False. And does not
 					' short-circuit, so the save call in the condition runs whatever the name.
 					lResponse = MsgBox("Could Not Save File " & gl_sFileName, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Label Tasks")
@@ -422,13 +411,13 @@ Partial Public Class frmLabelTasks
 				End If
 				
 				'loop traverses string in attempt to arrive at stop point
-				For lIterate3 = 1 To VB.Len(gl_sFileName)
-					If Mid(gl_sFileName, lIterate3, 1) = "\" Or Mid(gl_sFileName, lIterate3, 1) = "/" Then
-						lIterIndex = lIterate3
+				For lCharPos = 1 To VB.Len(gl_sFileName)
+					If Mid(gl_sFileName, lCharPos, 1) = "\" Or Mid(gl_sFileName, lCharPos, 1) = "/" Then
+						lLastSeparatorPos = lCharPos
 					End If
-				Next lIterate3
+				Next lCharPos
 				
-				gl_sLastAccessedPath = Mid(gl_sFileName, 1, lIterIndex)
+				gl_sLastAccessedPath = Mid(gl_sFileName, 1, lLastSeparatorPos)
 				
 			End If
 			

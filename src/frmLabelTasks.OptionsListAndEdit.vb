@@ -94,8 +94,8 @@ Partial Public Class frmLabelTasks
 #Region "List Box Button and Textbox event handlers"
     Private Sub butt_FindLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butt_FindLabel.Click
         Dim frmFind As frmFindLabel
-        Dim lListmaximum As Long
-        lListmaximum = 0
+        Dim lResponse As Long
+        lResponse = 0
         frmFind = New frmFindLabel
         If pb_bDetailChangesMade Then
             MsgBox("You have made changes in 'Label Details', ADD, UPDATE or CLEAR these changes first!", MsgBoxStyle.Information, "Label Details")
@@ -105,7 +105,7 @@ Partial Public Class frmLabelTasks
 
         ' gl_lMasterFileMax is -1 when the list is empty.
         If gl_lMasterFileMax < 0 Then
-            lListmaximum = MsgBox("You must add something to the list before searching!", MsgBoxStyle.Exclamation, "Label Tasks")
+            lResponse = MsgBox("You must add something to the list before searching!", MsgBoxStyle.Exclamation, "Label Tasks")
             frmFind.Dispose()
             Exit Sub
         Else
@@ -722,8 +722,8 @@ Partial Public Class frmLabelTasks
 
     Private Sub mnuToolsExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolsExport.Click
         Dim frmExportProg As frmExportProgress
-        Dim lLoopCounter As Long
-        lLoopCounter = 0
+        Dim lResponse As Long
+        lResponse = 0
         Dim iColCount As Integer
         iColCount = 0
         Dim iRowCount As Integer
@@ -746,7 +746,7 @@ Partial Public Class frmLabelTasks
         End If
 
         If gl_bListEmpty Then
-            lLoopCounter = MsgBox("There is nothing to Export!", vbExclamation, "Export File")
+            lResponse = MsgBox("There is nothing to Export!", vbExclamation, "Export File")
             Exit Sub
         Else
             ' Establish the Dialog settings

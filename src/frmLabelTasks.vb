@@ -1,12 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
-
-Imports System
-Imports System.Windows.Forms
-Imports System.Data
-Imports System.Messaging
-Imports System.Drawing
 
 Partial Public Class frmLabelTasks
 	Inherits System.Windows.Forms.Form
@@ -14,10 +7,6 @@ Partial Public Class frmLabelTasks
     Friend WithEvents lblSummaryRSP As System.Windows.Forms.Label
     Friend WithEvents lblSummaryPromoEnd As System.Windows.Forms.Label
     Friend WithEvents lblSummaryPromoStart As System.Windows.Forms.Label
-	''' <summary>
-	''' Public, unlike the Friend fields around it, makes this member visible outside the assembly
-	''' as well.
-	''' </summary>
 	Public WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents txtPromoEnd As System.Windows.Forms.TextBox
     Friend WithEvents txtPromoStart As System.Windows.Forms.TextBox
@@ -36,10 +25,6 @@ Partial Public Class frmLabelTasks
 	Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents mnucontextLabelListChangeTypeTo0 As System.Windows.Forms.MenuItem
 	Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler can touch controls
-    ''' directly and never runs at the same moment as another UI event handler.
-    ''' </summary>
     Friend WithEvents ScrollGridTimer As System.Windows.Forms.Timer
 	Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
     Friend WithEvents lblHelpOnOff As System.Windows.Forms.Label
@@ -79,10 +64,6 @@ Partial Public Class frmLabelTasks
     Friend WithEvents mnuFileSave As System.Windows.Forms.MenuItem
     Friend WithEvents lblSelectedTotal As System.Windows.Forms.Label
     Friend WithEvents mnuFileClose As System.Windows.Forms.MenuItem
-    ''' <summary>
-    ''' Tick fires on the UI thread only while the timer is enabled, so an auto-save run from here
-    ''' cannot overlap an edit made in another UI handler.
-    ''' </summary>
     Friend WithEvents AutoSaveTimer As System.Windows.Forms.Timer
     Friend WithEvents lblLabelTotal As System.Windows.Forms.Label
     Friend WithEvents lblLabelSummary As System.Windows.Forms.Label
@@ -91,10 +72,6 @@ Partial Public Class frmLabelTasks
     Friend WithEvents mnuHelpInterractiveHelp As System.Windows.Forms.MenuItem
     Friend WithEvents checkSelectedForPrinting As System.Windows.Forms.CheckBox
     Friend WithEvents butt_PrintLabels As System.Windows.Forms.Button
-    ''' <summary>
-    ''' This field has the same name as its type, so an unqualified SaveFileDialog in this class
-    ''' means this instance.
-    ''' </summary>
     Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents mnuFilePrintProductList As System.Windows.Forms.MenuItem
     Friend WithEvents mnuOptionsUseLabelDefault As System.Windows.Forms.MenuItem
@@ -153,10 +130,6 @@ Partial Public Class frmLabelTasks
 
     Public objListColumn As System.Data.DataColumn
     Public objListRow As System.Data.DataRow
-	''' <summary>
-	''' Every Boolean field below starts False and every Integer starts 0 until code sets it, so a
-	''' flag such as pb_bStarting or pb_bDontAutoSave reads False right after construction.
-	''' </summary>
 	Public bLockStartRow As Boolean
 
 	Public pb_bHelpContextOn As Boolean
