@@ -16,20 +16,19 @@ Public Class LabelDetailsEventsManager
 
         'Do not insert any code pertaining to Form. This will be handled by FormEvents
 
-        Dim fH As Boolean = True
         Dim bPrintLabels As Boolean
         Dim n, m, nLen, nPos, iListRef, lNullCount, lFreemem, nFileLen, nCodeLen, iOutput, nPacksize As Long
         Dim iStart, iEnd As Long
         Dim sMsg1, sMsg2 As String
-        Dim FormH2 As Boolean
+        Dim bDecimalPointFound As Boolean
 
-        Dim objFormHandle As LabelListEventsManager = New LabelListEventsManager()
+        Dim objListEventsManager As LabelListEventsManager = New LabelListEventsManager()
 
 
 
         sMsg1 = Nothing
         sMsg2 = Nothing
-        FormH2 = False
+        bDecimalPointFound = False
         bPrintLabels = False
 
         Select Case InterfaceEvent
@@ -80,7 +79,7 @@ Public Class LabelDetailsEventsManager
                     .txtQuantityToPrint.Text = "1"
                     .checkSelectedForPrinting.Checked = False
                     .ComboType.Refresh()
-                    objFormHandle.UpdateSummaryPanel(InterfaceForm)
+                    objListEventsManager.UpdateSummaryPanel(InterfaceForm)
                     .butt_Cancel.Enabled = False
                     .butt_Change.Enabled = False
                     gl_bChangeButtonClicked = False
@@ -124,7 +123,7 @@ Public Class LabelDetailsEventsManager
                     ' Edit, Options, Save, Merge, Close and Print stay off until a file is opened.
                     ' EV_FILEOPEN turns them on and EV_FILECLOSE turns them off again.
                     .mnuEdit.Enabled = False
-                    objFormHandle.ManageUndo(False)
+                    objListEventsManager.ManageUndo(False)
                     .mnuOptions.Enabled = False
                     .mnuFile.Enabled = True
                     .mnuFileNew.Enabled = True
@@ -153,7 +152,7 @@ Public Class LabelDetailsEventsManager
                 With InterfaceForm
 
                     .mnuEdit.Enabled = True
-                    objFormHandle.ManageUndo(False)
+                    objListEventsManager.ManageUndo(False)
                     .mnuFileSave.Enabled = True
                     .mnuFileSaveAs.Enabled = True
                     .mnuFileClose.Enabled = True
@@ -170,7 +169,7 @@ Public Class LabelDetailsEventsManager
 
                     UpdateFileName(InterfaceForm, gl_sFileName)
                     gl_bNullRowAdded = False
-                    objFormHandle.ManageUndo(False)
+                    objListEventsManager.ManageUndo(False)
 
 
                     If gl_lMasterFileMax >= 0 Then
@@ -182,7 +181,7 @@ Public Class LabelDetailsEventsManager
                     ' Clears the entry fields and buttons before the list is filled. Its return
                     ' value is ignored.
                     bLabelDetailsManager(InterfaceForm, EV_CANCEL)
-                    objFormHandle.ListEventsManager(InterfaceForm, EV_LIST_INITIALISE)
+                    objListEventsManager.ListEventsManager(InterfaceForm, EV_LIST_INITIALISE)
                     gl_bFileOpen = True
 
                     System.Windows.Forms.Application.DoEvents()
@@ -191,7 +190,7 @@ Public Class LabelDetailsEventsManager
                         .SelectedLabelsGrid.Select(0)
                         ' EV_LIST_SELECT is sent to gl_hMainFormHandle rather than InterfaceForm,
                         ' so it acts on the main form.
-                        objFormHandle.ListEventsManager(gl_hMainFormHandle, EV_LIST_SELECT)
+                        objListEventsManager.ListEventsManager(gl_hMainFormHandle, EV_LIST_SELECT)
                     Else
                         bLabelDetailsManager(InterfaceForm, EV_CANCEL)
                     End If
@@ -231,13 +230,12 @@ Public Class LabelDetailsEventsManager
 
                 With InterfaceForm
 
-                    ' fH is always True, so this only tests whether help is on.
-                    If (gl_bHelpOn = fH) Then
+                    If (gl_bHelpOn = True) Then
                         .Help11.Visible = False
                     End If
 
                     .mnuEdit.Enabled = False
-                    objFormHandle.ManageUndo(False)
+                    objListEventsManager.ManageUndo(False)
                     .mnuFileSave.Enabled = False
                     .mnuFileSaveAs.Enabled = False
                     .mnuFileClose.Enabled = False
@@ -322,11 +320,7 @@ Public Class LabelDetailsEventsManager
 
                     'Now that the extraneous data has been removed, perform more
                     'general data validation
-                    Dim nChars As Long
-
-                    nChars = Len(.txtPrice.Text)
-
-                    For n = 1 To nChars
+                    For n = 1 To Len(.txtPrice.Text)
                         ' Only digits and "." are allowed, so signs, commas and currency symbols
                         ' are rejected.
                         If Not IsNumeric(Mid(.txtPrice.Text, n, 1)) And Not Mid(.txtPrice.Text, n, 1) = "." Then
@@ -347,7 +341,7 @@ Public Class LabelDetailsEventsManager
                                 .txtPrice.Focus()
                                 Return False
                             End If
-                            FormH2 = True
+                            bDecimalPointFound = True
                         End If
                     Next
 
@@ -359,7 +353,7 @@ Public Class LabelDetailsEventsManager
                         End If
                     End If
 
-                    If FormH2 = False Then
+                    If bDecimalPointFound = False Then
                         ' A whole number gets two decimals added, so "12" becomes "12.00".
                         .txtPrice.Text = .txtPrice.Text & ".00"
                     End If
@@ -404,11 +398,7 @@ Public Class LabelDetailsEventsManager
 
                     'Now that the extraneous data has been removed, perform more
                     'general data validation
-                    Dim nChars As Long
-
-                    nChars = Len(.txtRSPrice.Text)
-
-                    For n = 1 To nChars
+                    For n = 1 To Len(.txtRSPrice.Text)
                         If Not IsNumeric(Mid(.txtRSPrice.Text, n, 1)) And Not Mid(.txtRSPrice.Text, n, 1) = "." Then
                             EntryError("Product RS Price Missing or Incorrect")
                             .txtRSPrice.Focus()
@@ -424,7 +414,7 @@ Public Class LabelDetailsEventsManager
                                 .txtRSPrice.Focus()
                                 Return False
                             End If
-                            FormH2 = True
+                            bDecimalPointFound = True
                         End If
                     Next
 
@@ -436,7 +426,7 @@ Public Class LabelDetailsEventsManager
                         End If
                     End If
 
-                    If FormH2 = False Then
+                    If bDecimalPointFound = False Then
                         .txtRSPrice.Text = .txtRSPrice.Text & ".00"
                     End If
 
@@ -476,12 +466,7 @@ Public Class LabelDetailsEventsManager
                     End If
 
 
-                    Dim nChars As Long
-
-                    nChars = Len(.txtVAT.Text)
-
-
-                    For n = 1 To nChars
+                    For n = 1 To Len(.txtVAT.Text)
                         If Not IsNumeric(Mid(.txtVAT.Text, n, 1)) And Not Mid(.txtVAT.Text, n, 1) = "." Then
                             EntryError("VAT Missing or Incorrect")
                             .txtVAT.Focus()
@@ -498,7 +483,7 @@ Public Class LabelDetailsEventsManager
                                 .txtVAT.Focus()
                                 Return False
                             End If
-                            FormH2 = True
+                            bDecimalPointFound = True
                         End If
                     Next
 
@@ -510,7 +495,7 @@ Public Class LabelDetailsEventsManager
                         End If
                     End If
 
-                    If FormH2 = False Then
+                    If bDecimalPointFound = False Then
                         .txtVAT.Text = .txtVAT.Text & ".00"
                     End If
 
@@ -572,7 +557,7 @@ Public Class LabelDetailsEventsManager
                     .txtPromoEnd.Text = Nothing
                     .checkSelectedForPrinting.Checked = False
 
-                    objFormHandle.UpdateSummaryPanel(InterfaceForm)
+                    objListEventsManager.UpdateSummaryPanel(InterfaceForm)
 
                     .butt_Add.Enabled = True
                     .butt_Change.Enabled = False
@@ -611,9 +596,7 @@ Public Class LabelDetailsEventsManager
     ''' </summary>
     Public Sub EntryError(ByVal sErrMsg As String)
 
-        Dim nResponse As Long
-
-        nResponse = MsgBox(sErrMsg, vbExclamation, "Label Tasks")
+        MsgBox(sErrMsg, vbExclamation, "Label Tasks")
     End Sub
 
     ''' <summary>
@@ -623,7 +606,7 @@ Public Class LabelDetailsEventsManager
     Public Function CalculateCheckDigit(ByVal sBarcode As String) As Boolean
 
         ' Function to calculate the barcode check digit
-        Dim n, m, iCheckDigit As Long
+        Dim n, iCheckDigit As Long
         Dim nAdd, nCode As Long
         Dim nOdd, nEven As Long
         Dim sSubString As String
@@ -655,8 +638,7 @@ Public Class LabelDetailsEventsManager
         sCheck = Right(sBarcode, 1)
 
         If Len(sSubString) > 0 Then
-            m = Len(sSubString)
-            For n = m To 1 Step -1
+            For n = Len(sSubString) To 1 Step -1
                 nCode = Val(Mid(sSubString, n, 1))
                 ' Positions are counted from the left of the data part. With 12 data digits
                 ' (EAN-13) the 2nd, 4th ... 12th digits are the ones weighted by 3.

@@ -18,15 +18,15 @@ Public Class LabelListEventsManager
         Dim i As Long
         Dim X As Long
         Dim Y As Long
-        Dim iCountChecks As Long = 0
-        Dim lMaxCell As Long = 0
-        Dim lMinCell As Long = 0
+        Dim iLastKeptRecord As Long = 0
+        Dim lRow As Long = 0
+        Dim lColumn As Long = 0
         Dim lNextCell As Long = 0
         Dim m_objAdj_DataGrid As New Adjust_DataGrid
         Dim m_objLabelDetailsEventsManager As New LabelDetailsEventsManager
         Dim iTempMaxRows As Long = 0
-        Dim iSortLoopVariable As Long = 0
-        Dim iTempSortLoopVariable As Long = 0
+        Dim iRecord As Long = 0
+        Dim iSavedListAddition As Long = 0
         Dim iLoopEscape As Long = 0
         Dim m_objDataGridTableStyle As New System.Windows.Forms.DataGridTableStyle
 
@@ -160,7 +160,7 @@ Public Class LabelListEventsManager
 
                         ' gl_iListAddition is saved here and put back after the detail fields are
                         ' cleared by EV_CANCEL below.
-                        iTempSortLoopVariable = gl_iListAddition
+                        iSavedListAddition = gl_iListAddition
 
                         If gl_bSelectionExists Then
 
@@ -275,7 +275,7 @@ Public Class LabelListEventsManager
 
                         gl_bChangesMade = True
                         gl_bListEmpty = False
-                        gl_iListAddition = iTempSortLoopVariable
+                        gl_iListAddition = iSavedListAddition
 
                         ' gl_iListAddition equals gl_iCurrentItem when the last list action was a
                         ' row select, which sets both together; then the edited row stays current,
@@ -304,7 +304,7 @@ Public Class LabelListEventsManager
                             Exit Function
                         End If
 
-                        If gl_lMasterFileMax < 0 Or lMaxCell > gl_lMasterFileMax Then
+                        If gl_lMasterFileMax < 0 Or lRow > gl_lMasterFileMax Then
                             ListEventsManager = False
                             Exit Function
                         End If
@@ -322,40 +322,40 @@ Public Class LabelListEventsManager
 
                         bInvokeUndoActions()
 
-                        ' Starting at -1 leaves iCountChecks as the index of the last kept record,
+                        ' Starting at -1 leaves iLastKeptRecord as the index of the last kept record,
                         ' which becomes the new max. Of 5 rows with rows 1 and 3 selected, rows 0,
                         ' 2 and 4 are kept and the new max is 2; if every row is selected it ends
                         ' at -1, meaning empty.
-                        iCountChecks = -1
+                        iLastKeptRecord = -1
 
                         iTempMaxRows = -1
 
                         iLoopEscape = -1
 
-                        For iSortLoopVariable = 0 To gl_lMasterFileMax
+                        For iRecord = 0 To gl_lMasterFileMax
 
                             ' Rows selected in the grid are the ones being deleted; all other rows
                             ' are copied across.
-                            If .SelectedLabelsGrid.IsSelected((iSortLoopVariable)) = False Then
+                            If .SelectedLabelsGrid.IsSelected((iRecord)) = False Then
 
-                                iCountChecks = iCountChecks + 1  '--> basically counts rows
+                                iLastKeptRecord = iLastKeptRecord + 1  '--> basically counts rows
 
                                 For Y = 0 To 12 '--> number of fields
 
-                                    gl_sTempStoreArray(Y, iCountChecks) = gl_sMasterFileArray(Y, iSortLoopVariable)
+                                    gl_sTempStoreArray(Y, iLastKeptRecord) = gl_sMasterFileArray(Y, iRecord)
 
                                 Next Y
 
-                                iTempMaxRows = iSortLoopVariable
+                                iTempMaxRows = iRecord
 
                             Else
                                 ' Cleared while bound: Mono's grid keeps the selection of removed rows.
-                                .SelectedLabelsGrid.UnSelect(iSortLoopVariable)
+                                .SelectedLabelsGrid.UnSelect(iRecord)
                             End If
 
-                        Next iSortLoopVariable
+                        Next iRecord
 
-                        gl_lMasterFileMax = iCountChecks
+                        gl_lMasterFileMax = iLastKeptRecord
 
                         ' The whole array is cleared before the kept records are copied back, so
                         ' records past the new max do not linger.
@@ -414,27 +414,27 @@ Public Class LabelListEventsManager
                         If MainForm.contextChangeAllSelect.Text = "Select All Labels For Printing" Then
 
                             ' set everything => *
-                            For lMaxCell = 0 To gl_lMasterFileMax
-                                gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED
+                            For lRow = 0 To gl_lMasterFileMax
+                                gl_sMasterFileArray(7, lRow) = LABEL_CHECKED
 
-                                .objListRow = .objListTable.Rows(lMaxCell)
-                                .objListRow("Print") = gl_sMasterFileArray(7, lMaxCell)
+                                .objListRow = .objListTable.Rows(lRow)
+                                .objListRow("Print") = gl_sMasterFileArray(7, lRow)
 
-                            Next lMaxCell
+                            Next lRow
                             .contextChangeAllSelect.Text = "Deselect All Labels For Printing"
                             .mnuEditSelectAll.Text = "Deselect All Labels For Printing"
 
                         Else
 
                             ' set everything => (x)
-                            For lMaxCell = 0 To gl_lMasterFileMax
-                                gl_sMasterFileArray(7, lMaxCell) = LABEL_X
+                            For lRow = 0 To gl_lMasterFileMax
+                                gl_sMasterFileArray(7, lRow) = LABEL_X
 
-                                .objListRow = MainForm.objListTable.Rows(lMaxCell)
+                                .objListRow = MainForm.objListTable.Rows(lRow)
 
-                                .objListRow("Print") = gl_sMasterFileArray(7, lMaxCell)
+                                .objListRow("Print") = gl_sMasterFileArray(7, lRow)
 
-                            Next lMaxCell
+                            Next lRow
                             .contextChangeAllSelect.Text = "Select All Labels For Printing"
                             .mnuEditSelectAll.Text = "Select All Labels For Printing"
                         End If
@@ -461,111 +461,110 @@ Public Class LabelListEventsManager
                         End If
 
 
-                        Dim CurrentCell As System.Windows.Forms.DataGridCell = .SelectedLabelsGrid.CurrentCell
                         ' First save the screen coordinates of the selected cell
-                        lMinCell = CurrentCell.ColumnNumber
-                        lMaxCell = .SelectedLabelsGrid.CurrentRowIndex
+                        lColumn = .SelectedLabelsGrid.CurrentCell.ColumnNumber
+                        lRow = .SelectedLabelsGrid.CurrentRowIndex
 
                         ' Clicking the blank placeholder row clears the detail fields instead of
                         ' loading a record.
-                        If lMaxCell = gl_lMasterFileMax + 1 And gl_bNullRowAdded = True Then
+                        If lRow = gl_lMasterFileMax + 1 And gl_bNullRowAdded = True Then
                             Call m_objLabelDetailsEventsManager.bLabelDetailsManager(gl_hMainFormHandle, EV_CANCEL)
                             Exit Function
                         End If
 
-                        If lMaxCell < 0 Or lMaxCell > gl_lMasterFileMax Then Exit Function
+                        If lRow < 0 Or lRow > gl_lMasterFileMax Then Exit Function
 
                         ' Column 4 is the Print column, the fifth column of the list table.
-                        If lMinCell = 4 Then
+                        If lColumn = 4 Then
                             ' Have clicked on the Print column.... - toggle the box selected/deselected....
                             If gl_bIgnoreColClick = False Then
 
-                                If gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED Then
-                                    gl_sMasterFileArray(7, lMaxCell) = LABEL_X
-                                ElseIf gl_sMasterFileArray(7, lMaxCell) = LABEL_X Then
-                                    gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED
+                                If gl_sMasterFileArray(7, lRow) = LABEL_CHECKED Then
+                                    gl_sMasterFileArray(7, lRow) = LABEL_X
+                                ElseIf gl_sMasterFileArray(7, lRow) = LABEL_X Then
+                                    gl_sMasterFileArray(7, lRow) = LABEL_CHECKED
                                 End If
 
                             End If
 
 
-                            .objListRow = .objListTable.Rows(lMaxCell)
-                            .objListRow("Print") = gl_sMasterFileArray(7, lMaxCell)
+                            .objListRow = .objListTable.Rows(lRow)
+                            .objListRow("Print") = gl_sMasterFileArray(7, lRow)
 
                             ' Save a snapshot of the cell's contents
-                            .SelectedLabelsGrid.Select(lMaxCell)
+                            .SelectedLabelsGrid.Select(lRow)
 
                             ' TrimEnd removes trailing padding from the stored fields before they
                             ' are shown.
-                            .txtProductName.Text = gl_sMasterFileArray(0, lMaxCell).TrimEnd(" "c)
-                            .txtPrice.Text = gl_sMasterFileArray(1, lMaxCell).TrimEnd(" "c)
-                            .txtBinLocation.Text = gl_sMasterFileArray(2, lMaxCell).TrimEnd(" "c)
-                            .txtVAT.Text = gl_sMasterFileArray(3, lMaxCell).TrimEnd(" "c)
+                            .txtProductName.Text = gl_sMasterFileArray(0, lRow).TrimEnd(" "c)
+                            .txtPrice.Text = gl_sMasterFileArray(1, lRow).TrimEnd(" "c)
+                            .txtBinLocation.Text = gl_sMasterFileArray(2, lRow).TrimEnd(" "c)
+                            .txtVAT.Text = gl_sMasterFileArray(3, lRow).TrimEnd(" "c)
                             ' CInt throws on stored text that is not numeric, which sends the step
                             ' to the catch and a full rebuild.
-                            .ComboType.SelectedIndex = CInt(gl_sMasterFileArray(4, lMaxCell).TrimEnd(" "c))
-                            .txtPackSize.Text = gl_sMasterFileArray(5, lMaxCell).TrimEnd(" "c)
+                            .ComboType.SelectedIndex = CInt(gl_sMasterFileArray(4, lRow).TrimEnd(" "c))
+                            .txtPackSize.Text = gl_sMasterFileArray(5, lRow).TrimEnd(" "c)
 
                             ' only write the barcode if the record has one...
-                            If Len(gl_sMasterFileArray(6, lMaxCell)) > 0 Then
-                                .txtBarcode.Text = gl_sMasterFileArray(6, lMaxCell).TrimEnd(" "c)
+                            If Len(gl_sMasterFileArray(6, lRow)) > 0 Then
+                                .txtBarcode.Text = gl_sMasterFileArray(6, lRow).TrimEnd(" "c)
                             Else
                                 .txtBarcode.Text = vbNullString
                             End If
 
                             ' A flag that is neither constant leaves the checkbox as it was.
-                            If gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED Then
+                            If gl_sMasterFileArray(7, lRow) = LABEL_CHECKED Then
 
                                 .checkSelectedForPrinting.Checked = True
 
-                            ElseIf gl_sMasterFileArray(7, lMaxCell) = LABEL_X Then
+                            ElseIf gl_sMasterFileArray(7, lRow) = LABEL_X Then
 
                                 .checkSelectedForPrinting.Checked = False
 
                             End If
 
-                            .txtQuantityToPrint.Text = gl_sMasterFileArray(8, lMaxCell).TrimEnd(" "c)
+                            .txtQuantityToPrint.Text = gl_sMasterFileArray(8, lRow).TrimEnd(" "c)
 
-                            .txtProductCode.Text = gl_sMasterFileArray(9, lMaxCell).TrimEnd(" "c)
+                            .txtProductCode.Text = gl_sMasterFileArray(9, lRow).TrimEnd(" "c)
 
-                            .txtPromoStart.Text = gl_sMasterFileArray(10, lMaxCell).TrimEnd(" "c)
-                            .txtPromoEnd.Text = gl_sMasterFileArray(11, lMaxCell).TrimEnd(" "c)
-                            .txtRSPrice.Text = gl_sMasterFileArray(12, lMaxCell).TrimEnd(" "c)
+                            .txtPromoStart.Text = gl_sMasterFileArray(10, lRow).TrimEnd(" "c)
+                            .txtPromoEnd.Text = gl_sMasterFileArray(11, lRow).TrimEnd(" "c)
+                            .txtRSPrice.Text = gl_sMasterFileArray(12, lRow).TrimEnd(" "c)
                             ToggleListControls()
                             gl_bChangesMade = True
 
                         Else
                             ' Save a snapshot of the cell's contents
-                            .SelectedLabelsGrid.Select(lMaxCell)
+                            .SelectedLabelsGrid.Select(lRow)
 
-                            .txtProductName.Text = gl_sMasterFileArray(0, lMaxCell).TrimEnd(" "c)
-                            .txtPrice.Text = gl_sMasterFileArray(1, lMaxCell).TrimEnd(" "c)
-                            .txtBinLocation.Text = gl_sMasterFileArray(2, lMaxCell).TrimEnd(" "c)
-                            .txtVAT.Text = gl_sMasterFileArray(3, lMaxCell).TrimEnd(" "c)
-                            .ComboType.SelectedIndex = CInt(gl_sMasterFileArray(4, lMaxCell).TrimEnd(" "c))
-                            .txtPackSize.Text = gl_sMasterFileArray(5, lMaxCell).TrimEnd(" "c)
+                            .txtProductName.Text = gl_sMasterFileArray(0, lRow).TrimEnd(" "c)
+                            .txtPrice.Text = gl_sMasterFileArray(1, lRow).TrimEnd(" "c)
+                            .txtBinLocation.Text = gl_sMasterFileArray(2, lRow).TrimEnd(" "c)
+                            .txtVAT.Text = gl_sMasterFileArray(3, lRow).TrimEnd(" "c)
+                            .ComboType.SelectedIndex = CInt(gl_sMasterFileArray(4, lRow).TrimEnd(" "c))
+                            .txtPackSize.Text = gl_sMasterFileArray(5, lRow).TrimEnd(" "c)
 
-                            If Len(gl_sMasterFileArray(6, lMaxCell)) > 0 Then
-                                .txtBarcode.Text = gl_sMasterFileArray(6, lMaxCell).TrimEnd(" "c)
+                            If Len(gl_sMasterFileArray(6, lRow)) > 0 Then
+                                .txtBarcode.Text = gl_sMasterFileArray(6, lRow).TrimEnd(" "c)
                             Else
                                 .txtBarcode.Text = vbNullString
                             End If
 
-                            If gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED Then
+                            If gl_sMasterFileArray(7, lRow) = LABEL_CHECKED Then
 
                                 .checkSelectedForPrinting.Checked = True
 
-                            ElseIf gl_sMasterFileArray(7, lMaxCell) = LABEL_X Then
+                            ElseIf gl_sMasterFileArray(7, lRow) = LABEL_X Then
 
                                 .checkSelectedForPrinting.Checked = False
 
                             End If
 
-                            .txtQuantityToPrint.Text = gl_sMasterFileArray(8, lMaxCell).TrimEnd(" "c)
-                            .txtProductCode.Text = gl_sMasterFileArray(9, lMaxCell).TrimEnd(" "c)
-                            .txtPromoStart.Text = gl_sMasterFileArray(10, lMaxCell).Trim(" "c)
-                            .txtPromoEnd.Text = gl_sMasterFileArray(11, lMaxCell).TrimEnd(" "c)
-                            .txtRSPrice.Text = gl_sMasterFileArray(12, lMaxCell).TrimEnd(" "c)
+                            .txtQuantityToPrint.Text = gl_sMasterFileArray(8, lRow).TrimEnd(" "c)
+                            .txtProductCode.Text = gl_sMasterFileArray(9, lRow).TrimEnd(" "c)
+                            .txtPromoStart.Text = gl_sMasterFileArray(10, lRow).Trim(" "c)
+                            .txtPromoEnd.Text = gl_sMasterFileArray(11, lRow).TrimEnd(" "c)
+                            .txtRSPrice.Text = gl_sMasterFileArray(12, lRow).TrimEnd(" "c)
 
                         End If
 
@@ -596,7 +595,7 @@ Public Class LabelListEventsManager
                         ' gl_lPassRefRow and gl_iPassRefCol hold the row and column clicked in the
                         ' preview; a negative row means there is nothing to act on.
                         If gl_lPassRefRow < 0 Then Exit Function
-                        lMaxCell = gl_lPassRefRow
+                        lRow = gl_lPassRefRow
 
 
                         ' In the merge context the Print column is column 3 of objLabelListTable,
@@ -606,15 +605,15 @@ Public Class LabelListEventsManager
                                 ' Have clicked on the Print column.... - toggle the box selected/deselected....
                                 If gl_bIgnoreColClick = False Then
 
-                                    If gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED Then
-                                        gl_sMasterFileArray(7, lMaxCell) = LABEL_X
-                                    ElseIf gl_sMasterFileArray(7, lMaxCell) = LABEL_X Then
-                                        gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED
+                                    If gl_sMasterFileArray(7, lRow) = LABEL_CHECKED Then
+                                        gl_sMasterFileArray(7, lRow) = LABEL_X
+                                    ElseIf gl_sMasterFileArray(7, lRow) = LABEL_X Then
+                                        gl_sMasterFileArray(7, lRow) = LABEL_CHECKED
                                     End If
 
                                     ' Find the relevant ROW - get the data and change it !!
-                                    objLabelListRow = objLabelListTable.Rows(lMaxCell)
-                                    objLabelListRow("Select") = gl_sMasterFileArray(7, lMaxCell)
+                                    objLabelListRow = objLabelListTable.Rows(lRow)
+                                    objLabelListRow("Select") = gl_sMasterFileArray(7, lRow)
 
                                 End If
                             End If
@@ -622,13 +621,13 @@ Public Class LabelListEventsManager
                             If gl_iPassRefCol = 3 Then
                                 ' Have clicked on the Print column.... - toggle the box selected/deselected....
 
-                                If gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED Then
-                                    gl_sMasterFileArray(7, lMaxCell) = LABEL_X
-                                ElseIf gl_sMasterFileArray(7, lMaxCell) = LABEL_X Then
-                                    gl_sMasterFileArray(7, lMaxCell) = LABEL_CHECKED
+                                If gl_sMasterFileArray(7, lRow) = LABEL_CHECKED Then
+                                    gl_sMasterFileArray(7, lRow) = LABEL_X
+                                ElseIf gl_sMasterFileArray(7, lRow) = LABEL_X Then
+                                    gl_sMasterFileArray(7, lRow) = LABEL_CHECKED
                                 End If
-                                objLabelListRow = objLabelListTable.Rows(lMaxCell)
-                                objLabelListRow("Select") = gl_sMasterFileArray(7, lMaxCell)
+                                objLabelListRow = objLabelListTable.Rows(lRow)
+                                objLabelListRow("Select") = gl_sMasterFileArray(7, lRow)
 
                             End If
 
@@ -799,14 +798,14 @@ Public Class LabelListEventsManager
         Dim bDescriptionFound As Boolean = False
         Dim myBarcode As String
         Dim myDescription As String
-        Dim bContinueChecking As Boolean
+        Dim bProceedWithAdd As Boolean
 
         bBarcodeFound = False
         bDescriptionFound = False
 
         myBarcode = gl_hMainFormHandle.txtBarcode.Text
         myDescription = gl_hMainFormHandle.txtProductName.Text
-        bContinueChecking = True
+        bProceedWithAdd = True
 
         For X = 0 To gl_lMasterFileMax
 
@@ -829,18 +828,18 @@ Public Class LabelListEventsManager
         If bDescriptionFound = True Then
             iReply = MsgBox("A product with this description and / or Barcode already exists, do you want to add it anyway?", MsgBoxStyle.YesNo, "Label Tasks")
             If iReply = vbNo Then
-                bContinueChecking = False
-                Return bContinueChecking
+                bProceedWithAdd = False
+                Return bProceedWithAdd
             End If
         ElseIf bBarcodeFound = True Then
             iReply = MsgBox("A product with this barcode and / or Description already exists, do you want to add it anyway?", MsgBoxStyle.YesNo, "Label Tasks")
             If iReply = vbNo Then
-                bContinueChecking = False
-                Return bContinueChecking
+                bProceedWithAdd = False
+                Return bProceedWithAdd
             End If
         End If
 
-        Return bContinueChecking
+        Return bProceedWithAdd
 
     End Function
     ''' <summary>
