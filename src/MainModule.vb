@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports VB = Microsoft.VisualBasic
-Imports Microsoft.Win32
 Imports System.IO
 Imports System.Reflection
 Module MainModule
@@ -22,9 +20,6 @@ Module MainModule
     Public UNIT_FILE As Long = 6
     Public TYPE_FILE As Long = 7
     Public SETTINGS_FILE As Long = 8
-    ''' <summary>
-    ''' Dimensions (12, 1) give indices 0 to 12 by 0 to 1, that is 13 by 2 entries.
-    ''' </summary>
     Public gl_sTempStoreArray(12, 1) As String
 
     ' ------------- APPLICATION STATE DEFS --------------------
@@ -776,13 +771,13 @@ Module MainModule
     ' if not, the traul for the new label is initiated.
     Public Function bLabelDesignerPresent() As Boolean
         Dim sPath, sAppFileData, sChangedPath As String
-        Dim iListFile, iWriteAppFile As Integer
+        Dim iListFile, iSeekResultFile As Integer
         Dim bPathsMatch As Boolean
         Dim bFoundCorrectWord As Boolean
         Dim exAttribute As Exception
         Dim frmLabelDesignWait As New frmLabelDesignWait
         iListFile = 0
-        iWriteAppFile = 0
+        iSeekResultFile = 0
         sAppFileData = Nothing
         sChangedPath = Nothing
         bPathsMatch = True ' Optimistic
@@ -863,10 +858,10 @@ Module MainModule
                         sChangedPath = Nothing
                         iListFile = FreeFile()
                         FileOpen(iListFile, sPath, OpenMode.Append)
-                        iWriteAppFile = FreeFile()
-                        FileOpen(iWriteAppFile, gl_sThisAppPath + "SeekResult", OpenMode.Input)
-                        While Not EOF(iWriteAppFile)
-                            sAppFileData = LineInput(iWriteAppFile)
+                        iSeekResultFile = FreeFile()
+                        FileOpen(iSeekResultFile, gl_sThisAppPath + "SeekResult", OpenMode.Input)
+                        While Not EOF(iSeekResultFile)
+                            sAppFileData = LineInput(iSeekResultFile)
                             If Len(sAppFileData) > 14 Then
                                 ' The first " Directory of " line names the folder that holds
                                 ' LabelDesign.exe; the path starts at character 15, with no
@@ -888,7 +883,7 @@ Module MainModule
                         ' search files are then removed before reporting.
                         If sChangedPath = Nothing Then
                             FileClose(iListFile)
-                            FileClose(iWriteAppFile)
+                            FileClose(iSeekResultFile)
                             If bFileExists(gl_sThisAppPath + "SeekResult") Then
                                 Kill(gl_sThisAppPath + "SeekResult")
                             End If
@@ -904,7 +899,7 @@ Module MainModule
                             frmLabelDesignWait.Dispose()
                             Return False
                         End If
-                        FileClose(iWriteAppFile)
+                        FileClose(iSeekResultFile)
                         gl_sDesignApplicationPath = sChangedPath
                         frmLabelDesignWait.Dispose()
                         Return True
@@ -943,7 +938,7 @@ Module MainModule
 
         ' The fixed install path is tried first; the drive-wide search runs only when Word is not
         ' there. Outside Windows there is no command interpreter to search with, and the shell's
-        ' Print verb (the shell32 stand-in) prints the document itself.
+        ' Print verb prints the document itself.
         If Not (bFileExists("C:\Program Files\Microsoft Office\Office\WinWord.exe")) And Environment.OSVersion.Platform = PlatformID.Win32NT Then
             ' Begin WinWord traul
             ' Remove the finishedwinwordtraul file if it exists

@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
-Imports System.IO
 Public Class PrintDocument
 
     'Declare the ShellExecute API function.
@@ -19,7 +17,7 @@ Public Class PrintDocument
 
     'Sends the given document to the default printer through the shell.
     Public Function SpoolToPrinter(ByVal sFileToSpool As String, _
-                          ByVal lClientArgs As Long, _
+                          ByVal lShowCommand As Long, _
                           ByVal CallingForm As System.Windows.Forms.Form) As Boolean
 
         ' The form handle becomes the owner window for any message the shell shows while printing.
@@ -52,7 +50,7 @@ Public Class PrintDocument
                                     sFileToSpool, _
                                     Parameters, _
                                     Directory, _
-                                    lClientArgs).ToInt64()
+                                    lShowCommand).ToInt64()
         'ShellExecute returns a value greater than 32 if successful.
         If lReturnValue <= 32 Then
             SpoolToPrinter = False

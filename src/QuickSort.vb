@@ -4,8 +4,7 @@ Public Class QuickSort
 
     ''' <summary>
     ''' Sorts columns lo0 to hi0 of a 13-row table by field 0 in place; each column is one record
-    ''' and its other twelve fields move with it. Arrays pass by reference, so the caller's table is
-    ''' changed.
+    ''' and its other twelve fields move with it.
     ''' </summary>
     Public Function Sort( _
             ByVal sDataArray(,) As String, _
@@ -19,7 +18,7 @@ Public Class QuickSort
         Dim lo As Long
         Dim hi As Long
         Dim Counter As Integer
-        Dim lTempArray() As String
+        Dim sPivotArray() As String
         Dim sTempArray(12) As String
 
         ' Initialize variables.
@@ -27,7 +26,7 @@ Public Class QuickSort
         hi = 0
         Counter = 0
         i = 0
-        ReDim lTempArray(12)
+        ReDim sPivotArray(12)
 
         lo = lo0
         hi = hi0
@@ -64,7 +63,7 @@ Public Class QuickSort
         For Counter = 0 To 12
             ' (lo + hi) / 2 is a Double rounded to even on conversion: lo 0, hi 3 gives 1.5, which
             ' picks column 2; lo 1, hi 4 gives 2.5, also column 2.
-            lTempArray(Counter) = sDataArray(Counter, (lo + hi) / 2)
+            sPivotArray(Counter) = sDataArray(Counter, (lo + hi) / 2)
         Next Counter
 
         ' transfer values
@@ -73,9 +72,9 @@ Public Class QuickSort
         Next Counter
 
         For Counter = 0 To 12
-            ' The pivot record is parked at hi and a copy kept in lTempArray, so the scans compare
-            ' against lTempArray(0) while records move.
-            sDataArray(Counter, hi) = lTempArray(Counter)
+            ' The pivot record is parked at hi and a copy kept in sPivotArray, so the scans compare
+            ' against sPivotArray(0) while records move.
+            sDataArray(Counter, hi) = sPivotArray(Counter)
         Next Counter
 
         Do While lo < hi
@@ -83,7 +82,7 @@ Public Class QuickSort
             ' to a value that is less than or equal to the pivot point
             ' value or when lo reaches the right end of the list.
 
-            Do While (sDataArray(0, lo) <= lTempArray(0)) And lo < hi
+            Do While (sDataArray(0, lo) <= sPivotArray(0)) And lo < hi
                 lo = lo + 1
             Loop
 
@@ -91,7 +90,7 @@ Public Class QuickSort
             ' to a value that is greater than or equal to the pivot point
             ' value or when hi reaches the left end of the list.
 
-            Do While (lTempArray(0) <= sDataArray(0, hi)) And lo < hi
+            Do While (sPivotArray(0) <= sDataArray(0, hi)) And lo < hi
                 hi = hi - 1
             Loop
 
@@ -132,7 +131,7 @@ Public Class QuickSort
         Next Counter
 
         For Counter = 0 To 12
-            sDataArray(Counter, hi) = lTempArray(Counter)
+            sDataArray(Counter, hi) = sPivotArray(Counter)
         Next Counter
 
         ' Sort the two sub-lists
