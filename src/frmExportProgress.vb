@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class frmExportProgress
 
     Public Sub New()
@@ -50,18 +48,18 @@ Public Class frmExportProgress
 
 
         'dimension te variables we are about to use
-        Dim sLabel As String
-        Dim sPartNumber As String
-        Dim sRevision As String
-        Dim sAlternateRevision As String
-        Dim sLabelsPerPartNo As String
-        Dim sContainsPartNo As String
-        Dim sRawMaterial As String
+        Dim sProductCode As String
+        Dim sProductName As String
+        Dim sWSPrice As String
+        Dim sRSPrice As String
+        Dim sBinLocation As String
+        Dim sVAT As String
         Dim sLabelType As String
-        Dim sInventoryNumber As String
+        Dim sPackSize As String
+        Dim sBarcode As String
         Dim sGroupNumber As String
         Dim sGroupNumber2 As String
-        Dim sNumSignatures As String
+        Dim sToPrint As String
         Dim sTaskNo As String
         Dim sSequence As String
         Dim sDescription As String
@@ -69,9 +67,9 @@ Public Class frmExportProgress
         Dim sPDmachine As String
         Dim sPDfixture As String
         Dim sPDjig As String
-        Dim sLabelLevelAss As String
-        Dim sLabelPDM As String
-        Dim sVendorMat As String
+        Dim sQuantity As String
+        Dim sPromoStart As String
+        Dim sPromoEnd As String
         Dim sBigTaskNo As String
         Dim sBigDescription As String
         Dim sLabelsAtOnce As String
@@ -89,72 +87,72 @@ Public Class frmExportProgress
 
             ' Records run from 0 to gl_lMasterFileMax.
             For lLoop = 0 To gl_lMasterFileMax
-                ' Label No. 6 chrs
-                sLabel = gl_sMasterFileArray(9, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(9, lLoop)), gl_WHITE_SPACE)
+                ' Product Code 6 chrs
+                sProductCode = gl_sMasterFileArray(9, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(9, lLoop)), gl_WHITE_SPACE)
 
-                ' Iron Part No. 35 chrs()
-                sPartNumber = gl_sMasterFileArray(0, lLoop) & StrDup(35 - Len(gl_sMasterFileArray(0, lLoop)), gl_WHITE_SPACE)
+                ' Product Name 35 chrs
+                sProductName = gl_sMasterFileArray(0, lLoop) & StrDup(35 - Len(gl_sMasterFileArray(0, lLoop)), gl_WHITE_SPACE)
 
-                ' Part No. contains comma so enclose it quotes
-                For iLoop = 1 To Len(sPartNumber)
-                    If Mid(sPartNumber, iLoop, 1) = "," Then
+                ' Product Name contains comma so enclose it in quotes
+                For iLoop = 1 To Len(sProductName)
+                    If Mid(sProductName, iLoop, 1) = "," Then
                         ' The quotes wrap the padded value, so the trailing spaces sit inside
                         ' them. The loop bound was fixed at the old length, so without Exit For
                         ' the shifted comma would be found again and quoted twice.
-                        sPartNumber = """" & sPartNumber & """"
+                        sProductName = """" & sProductName & """"
                         Exit For
                     End If
                 Next iLoop
 
-                ' Rev Level 8 chrs()
-                sRevision = gl_sMasterFileArray(1, lLoop) & StrDup(8 - Len(gl_sMasterFileArray(1, lLoop)), gl_WHITE_SPACE)
+                ' WS Price 8 chrs
+                sWSPrice = gl_sMasterFileArray(1, lLoop) & StrDup(8 - Len(gl_sMasterFileArray(1, lLoop)), gl_WHITE_SPACE)
 
-                ' Alternative rev
-                sAlternateRevision = gl_sMasterFileArray(12, lLoop) & StrDup(8 - Len(gl_sMasterFileArray(12, lLoop)), gl_WHITE_SPACE)
+                ' RS Price 8 chrs
+                sRSPrice = gl_sMasterFileArray(12, lLoop) & StrDup(8 - Len(gl_sMasterFileArray(12, lLoop)), gl_WHITE_SPACE)
 
-                ' Labels/ Part No. 5 chrs()
-                sLabelsPerPartNo = gl_sMasterFileArray(2, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(2, lLoop)), gl_WHITE_SPACE)
+                ' BIN Location 5 chrs
+                sBinLocation = gl_sMasterFileArray(2, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(2, lLoop)), gl_WHITE_SPACE)
 
-                ' Contains Part No. 5 chrs()
-                sContainsPartNo = gl_sMasterFileArray(3, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(3, lLoop)), gl_WHITE_SPACE)
+                ' VAT 5 chrs
+                sVAT = gl_sMasterFileArray(3, lLoop) & StrDup(5 - Len(gl_sMasterFileArray(3, lLoop)), gl_WHITE_SPACE)
 
-                ' Material   10 chrs
+                ' Label Type 10 chrs
                 If Val(gl_sMasterFileArray(4, lLoop)) > -1 Then
                     ' Column 4 holds an index into ComboType's items. Val of an empty or
                     ' non-numeric value is 0, so it maps to the first item.
-                    sRawMaterial = CStr(gl_hMainFormHandle.ComboType.Items(CInt(Val(gl_sMasterFileArray(4, lLoop)))))
+                    sLabelType = CStr(gl_hMainFormHandle.ComboType.Items(CInt(Val(gl_sMasterFileArray(4, lLoop)))))
                 Else
                     ' Len of Nothing is 0, so the next line turns this into ten spaces.
-                    sRawMaterial = Nothing
+                    sLabelType = Nothing
                 End If
-                sRawMaterial = sRawMaterial & StrDup(10 - Len(sRawMaterial), gl_WHITE_SPACE)
+                sLabelType = sLabelType & StrDup(10 - Len(sLabelType), gl_WHITE_SPACE)
 
-                ' Label Style 10 chrs()
-                sLabelType = gl_sMasterFileArray(5, lLoop) & StrDup(10 - Len(gl_sMasterFileArray(5, lLoop)), " ")
+                ' Pack Size 10 chrs
+                sPackSize = gl_sMasterFileArray(5, lLoop) & StrDup(10 - Len(gl_sMasterFileArray(5, lLoop)), " ")
 
-                ' Inventory No..  37 chrs
-                sInventoryNumber = gl_sMasterFileArray(6, lLoop) & StrDup(37 - Len(gl_sMasterFileArray(6, lLoop)), " ")
+                ' Barcode 37 chrs
+                sBarcode = gl_sMasterFileArray(6, lLoop) & StrDup(37 - Len(gl_sMasterFileArray(6, lLoop)), " ")
 
                 ' Group_Number - not printed...
 
-                ' Low level assembly
-                sLabelLevelAss = gl_sMasterFileArray(8, lLoop) & StrDup(2 - Len(gl_sMasterFileArray(8, lLoop)), " ")
+                ' Quantity 2 chrs
+                sQuantity = gl_sMasterFileArray(8, lLoop) & StrDup(2 - Len(gl_sMasterFileArray(8, lLoop)), " ")
 
-                sLabelPDM = gl_sMasterFileArray(10, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(10, lLoop)), " ")
+                sPromoStart = gl_sMasterFileArray(10, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(10, lLoop)), " ")
 
-                sVendorMat = gl_sMasterFileArray(11, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(11, lLoop)), " ")
+                sPromoEnd = gl_sMasterFileArray(11, lLoop) & StrDup(6 - Len(gl_sMasterFileArray(11, lLoop)), " ")
 
-                ' Get the Signatures boolean
+                ' Selected for printing
                 If gl_sMasterFileArray(7, lLoop) = LABEL_CHECKED Then
-                    sNumSignatures = "YES"
+                    sToPrint = "YES"
                 Else
-                    sNumSignatures = "NO"
+                    sToPrint = "NO"
                 End If
 
                 ' Print the line to the file
-                PrintLine(lExportFileNo, sLabel & "," & sPartNumber & "," & sRevision & "," & sAlternateRevision & "," & sLabelsPerPartNo & "," _
-                        & sContainsPartNo & "," & sRawMaterial & "," & sLabelType & "," & _
-                        sInventoryNumber & "," & sLabelPDM & "," & sVendorMat & "," & sNumSignatures)
+                PrintLine(lExportFileNo, sProductCode & "," & sProductName & "," & sWSPrice & "," & sRSPrice & "," & sBinLocation & "," _
+                        & sVAT & "," & sLabelType & "," & sPackSize & "," & _
+                        sBarcode & "," & sPromoStart & "," & sPromoEnd & "," & sToPrint)
                 ' Percent done, e.g. record 50 of 200 gives 25. A single record (max 0) would
                 ' divide 0 by 0, so it gets 100 directly.
                 If gl_lMasterFileMax > 0 Then
@@ -167,7 +165,6 @@ Public Class frmExportProgress
 
             'Close the export file
             FileClose(lExportFileNo)
-            ' Reset closes every file opened with FileOpen.
             Reset()
 
             'The export has ended

@@ -94,21 +94,21 @@ Public Class frmImport
         Dim s(10) As String
         Dim bDecimalFound As Boolean
         Dim l_activeFile As Integer = 0
-        Dim lRXMarkUp As Long = 0
+        Dim lRecNo As Long = 0
         Dim lReplyError As Long = 0
         Dim lRecordCount As Long
         Dim nCntr As Long
         Dim iLen As Integer
-        Dim iVal1 As Integer
+        Dim iChar As Integer
         Dim lLen As Long
         Dim lRecs As Long
         Dim fLabelDtls As New LabelDetailsEventsManager
         Dim fLabelList As New LabelListEventsManager
         Dim bDoHeader As Boolean = False
         Dim bValidRec As Boolean = False
-        Dim lErrorCount As Long = 0
-        Dim lVal1 As Double
-        Dim lVal2 As Double
+        Dim lErrorFileNo As Long = 0
+        Dim dFileBytes As Double
+        Dim dBytesRead As Double
         Dim sImportData As String = Nothing
         Dim lOffset As Integer = 0
         Dim bInQuotes As Boolean = False
@@ -129,14 +129,13 @@ Public Class frmImport
             l_activeFile = FreeFile()
             FileOpen(l_activeFile, gl_sImportFile, OpenMode.Input)
 
-            ' lErrorCount holds the file number of the problem log, not a count.
-            lErrorCount = FreeFile()
-            FileOpen(lErrorCount, gl_sThisAppPath & "ImportError.txt", OpenMode.Output)
-            PrintLine(lErrorCount, "Import CSV Problems were as follows...")
-            PrintLine(lErrorCount, "")
+            lErrorFileNo = FreeFile()
+            FileOpen(lErrorFileNo, gl_sThisAppPath & "ImportError.txt", OpenMode.Output)
+            PrintLine(lErrorFileNo, "Import CSV Problems were as follows...")
+            PrintLine(lErrorFileNo, "")
 
             ' The file size in bytes is the progress denominator while counting records.
-            lVal1 = FileLen(gl_sImportFile)
+            dFileBytes = FileLen(gl_sImportFile)
             ProgressBar.Value = 0
             lblFilePath.Text = "Validating File : " & gl_sImportFile
             lRecordCount = 0
@@ -171,7 +170,7 @@ Public Class frmImport
             ' the number of columns beyond the eleventh, e.g. 13 commas gives 3.
             If lMaxOffset < 10 Then
                 MsgBox("CSV File not in correct style, please see Import Help in the Help menu of Label Tasks.", 16, "CSV Import Style Incorrect")
-                FileClose(lErrorCount)
+                FileClose(lErrorFileNo)
                 Return False
             Else
                 If lMaxOffset > 10 Then
@@ -186,7 +185,7 @@ Public Class frmImport
             Do Until EOF(l_activeFile)
                 For lLen = 0 To 10
                     Input(l_activeFile, s(lLen))
-                    lVal2 = lVal2 + Microsoft.VisualBasic.Len(s(lLen))
+                    dBytesRead = dBytesRead + Microsoft.VisualBasic.Len(s(lLen))
                 Next lLen
                 ' Columns beyond the eleventh are read and joined onto s(10), so each pass of this
                 ' loop takes one whole record and lRecs counts records rather than fields.
@@ -198,11 +197,11 @@ Public Class frmImport
 
                 Next
                 lRecs = lRecs + 1
-                ' Adds 11 per record on top of the field text so the running total tracks lVal1,
+                ' Adds 11 per record on top of the field text so the running total tracks dFileBytes,
                 ' the file length in bytes.
-                lVal2 = lVal2 + 11
-                If lVal2 > 0 And lVal1 > 0 Then
-                    ProgressBar.Value = CInt((lVal2 / lVal1) * 100)
+                dBytesRead = dBytesRead + 11
+                If dBytesRead > 0 And dFileBytes > 0 Then
+                    ProgressBar.Value = CInt((dBytesRead / dFileBytes) * 100)
                 Else
                     ProgressBar.Value = 100
                 End If
@@ -218,23 +217,23 @@ Public Class frmImport
                     ' ReDim without Preserve empties the array, so the existing rows are copied
                     ' aside first and back afterwards.
                     ReDim gl_sTempStoreArray(12, gl_lMasterFileMax)
-                    For lRXMarkUp = 0 To gl_lMasterFileMax
+                    For lRecNo = 0 To gl_lMasterFileMax
                         For lLen = 0 To 12
-                            gl_sTempStoreArray(lLen, lRXMarkUp) = gl_sMasterFileArray(lLen, lRXMarkUp)
+                            gl_sTempStoreArray(lLen, lRecNo) = gl_sMasterFileArray(lLen, lRecNo)
                         Next lLen
                         Application.DoEvents()
-                    Next lRXMarkUp
+                    Next lRecNo
                     ' New capacity is baseline plus old capacity plus incoming rows, e.g. 500 +
                     ' (1000 + 800) = 2300.
                     gl_MAX_RECORDS = gl_MAX_RECORDS_BASELINE + (gl_MAX_RECORDS + lRecs)
                     ReDim gl_sMasterFileArray(12, gl_MAX_RECORDS)
 
-                    For lRXMarkUp = 0 To gl_lMasterFileMax
+                    For lRecNo = 0 To gl_lMasterFileMax
                         For lLen = 0 To 12
-                            gl_sMasterFileArray(lLen, lRXMarkUp) = gl_sTempStoreArray(lLen, lRXMarkUp)
+                            gl_sMasterFileArray(lLen, lRecNo) = gl_sTempStoreArray(lLen, lRecNo)
                         Next lLen
                         Application.DoEvents()
-                    Next lRXMarkUp
+                    Next lRecNo
                     ' Shrinks the temporary copy so its memory is released.
                     ReDim gl_sTempStoreArray(12, 1)
 
@@ -295,13 +294,13 @@ Public Class frmImport
                         s(0) = s(0).Trim(" ")
                         bDecimalFound = False
                         iLen = Len(s(0))
-                        For iVal1 = 1 To iLen
-                            If Mid(s(0), iVal1, 1) = "." Then
-                                If iLen <> iVal1 + 2 Then
-                                    If iLen = iVal1 + 2 - 1 Then
+                        For iChar = 1 To iLen
+                            If Mid(s(0), iChar, 1) = "." Then
+                                If iLen <> iChar + 2 Then
+                                    If iLen = iChar + 2 - 1 Then
                                         s(0) = s(0) & "0"
                                     Else
-                                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column A - WS Price Invalid, must have two decimal places")
+                                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column A - WS Price Invalid, must have two decimal places")
                                         bDoHeader = True
                                         bValidRec = False
                                     End If
@@ -324,13 +323,13 @@ Public Class frmImport
                         s(1) = s(1).Trim(" ")
                         bDecimalFound = False
                         iLen = Len(s(1))
-                        For iVal1 = 1 To iLen
-                            If Mid(s(1), iVal1, 1) = "." Then
-                                If iLen <> iVal1 + 2 Then
-                                    If iLen = iVal1 + 2 - 1 Then
+                        For iChar = 1 To iLen
+                            If Mid(s(1), iChar, 1) = "." Then
+                                If iLen <> iChar + 2 Then
+                                    If iLen = iChar + 2 - 1 Then
                                         s(1) = s(1) & "0"
                                     Else
-                                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column B - RS Price Invalid, must have two decimal places")
+                                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column B - RS Price Invalid, must have two decimal places")
                                         bDoHeader = True
                                         bValidRec = False
                                     End If
@@ -352,13 +351,13 @@ Public Class frmImport
                         s(7) = s(7).Trim(" ")
                         bDecimalFound = False
                         iLen = Len(s(7))
-                        For iVal1 = 1 To iLen
-                            If Mid(s(7), iVal1, 1) = "." Then
-                                If iLen <> iVal1 + 2 Then
-                                    If iLen = iVal1 + 2 - 1 Then
+                        For iChar = 1 To iLen
+                            If Mid(s(7), iChar, 1) = "." Then
+                                If iLen <> iChar + 2 Then
+                                    If iLen = iChar + 2 - 1 Then
                                         s(7) = s(7) & "0"
                                     Else
-                                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column D - VAT Value Invalid")
+                                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column D - VAT Value Invalid")
                                         bDoHeader = True
                                         bValidRec = False
                                     End If
@@ -375,27 +374,27 @@ Public Class frmImport
                         s(7) = "0.00"
                     End If
 
-                    If CDbl(Val(s(7))) < 0 And bValidRec = True Then
-                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column D - VAT Value Invalid")
+                    If Val(s(7)) < 0 And bValidRec = True Then
+                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column D - VAT Value Invalid")
                         bDoHeader = True
                         bValidRec = False
 
                     End If
                     s(6) = s(6).Trim(" ")
-                    For iVal1 = 1 To Len(s(6))
-                        If Mid(s(6), iVal1, 1) = "." Then
-                            PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column E - Label Type Invalid")
+                    For iChar = 1 To Len(s(6))
+                        If Mid(s(6), iChar, 1) = "." Then
+                            PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column E - Label Type Invalid")
                             bDoHeader = True
                             bValidRec = False
                             Exit For
                         End If
-                    Next iVal1
+                    Next iChar
                     ' A non-numeric or empty label type defaults to 3 while the row is still
                     ' valid, and is stored below as "4".
                     If bValidRec = True And Not IsNumeric(s(6)) Then s(6) = "3"
                     ' Label types outside 0 to 3 reject the row with a line in the problem file.
-                    If bValidRec = True And (CDbl(Val(s(6))) < 0 Or CDbl(Val(s(6))) > 3) Then
-                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column E - Label Type Invalid")
+                    If bValidRec = True And (Val(s(6)) < 0 Or Val(s(6)) > 3) Then
+                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column E - Label Type Invalid")
                         bDoHeader = True
                         bValidRec = False
                     End If
@@ -408,10 +407,10 @@ Public Class frmImport
                         gl_sMasterFileArray(1, gl_lMasterFileMax) = s(0).Trim(" ")
                         gl_sMasterFileArray(2, gl_lMasterFileMax) = s(3).Trim(" ")
                         gl_sMasterFileArray(3, gl_lMasterFileMax) = s(7).Trim(" ")
-                        If CDbl(Val(s(6))) >= 0 And CDbl(Val(s(6))) <= 3 Then
+                        If Val(s(6)) >= 0 And Val(s(6)) <= 3 Then
                             ' Label type is stored one higher, so 0 to 3 in the file become "1" to
                             ' "4".
-                            gl_sMasterFileArray(4, gl_lMasterFileMax) = Str(CDbl(Val(s(6))) + 1).Trim(" ")
+                            gl_sMasterFileArray(4, gl_lMasterFileMax) = Str(Val(s(6)) + 1).Trim(" ")
                         Else
                             gl_sMasterFileArray(4, gl_lMasterFileMax) = "2"
                         End If
@@ -432,21 +431,21 @@ Public Class frmImport
                     ' These checks only explain the failure in the problem file; the row is
                     ' rejected whatever they find.
                     If (Len(s(10)) = 0) Then
-                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column K - No Description Provided")
+                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column K - No Description Provided")
                     End If
                     If Len(s(7)) > 0 And Not IsNumeric(s(7)) Then
-                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column H - VAT Value Invalid")
+                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column H - VAT Value Invalid")
                     End If
                     If Not IsNumeric(s(0)) Then
-                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column A - WS Price Not Provided Or Invalid")
+                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column A - WS Price Not Provided Or Invalid")
                     End If
                     If Not IsNumeric(s(1)) Then
-                        PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column B - RS Price Not Provided Or Invalid")
+                        PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column B - RS Price Not Provided Or Invalid")
                     End If
                     ' A date is tested for digits only when it is exactly six characters long.
-                    If Len(s(4)) = 6 Then If Not IsNumeric(s(4)) Then PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column E - Promotional Start Date not numeric. Should be in the form DDMMYY")
-                    If Len(s(5)) = 6 Then If Not IsNumeric(s(5)) Then PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column F - Promotional End Date not numeric. Should be in the form DDMMYY")
-                    If Len(s(2)) > 37 Then PrintLine(lErrorCount, "Row(" & Str(nCntr) & ") Column C - Barcode length is greater then 37 characters")
+                    If Len(s(4)) = 6 Then If Not IsNumeric(s(4)) Then PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column E - Promotional Start Date not numeric. Should be in the form DDMMYY")
+                    If Len(s(5)) = 6 Then If Not IsNumeric(s(5)) Then PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column F - Promotional End Date not numeric. Should be in the form DDMMYY")
+                    If Len(s(2)) > 37 Then PrintLine(lErrorFileNo, "Row(" & Str(nCntr) & ") Column C - Barcode length is greater then 37 characters")
 
                     bDoHeader = True
                     bValidRec = False
@@ -456,7 +455,7 @@ Public Class frmImport
 
             Loop
             FileClose(l_activeFile)
-            FileClose(lErrorCount)
+            FileClose(lErrorFileNo)
 
             Me.Focus()
             Me.TopMost = True
