@@ -230,7 +230,7 @@ Public Class frmEOrderForm
 
     Private Sub txtEMail_keypress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEMail.KeyPress
 
-        Dim lTemp As Long
+        Dim lAtPos As Long
 
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
             If Len(txtEMail.Text) = 0 Then
@@ -238,15 +238,15 @@ Public Class frmEOrderForm
                 txtEMail.Focus()
             Else
                 'is there a @???
-                For lTemp = 1 To Len(txtEMail.Text)
-                    If Mid(txtEMail.Text, lTemp, 1) = "@" Then Exit For
-                Next lTemp
+                For lAtPos = 1 To Len(txtEMail.Text)
+                    If Mid(txtEMail.Text, lAtPos, 1) = "@" Then Exit For
+                Next lAtPos
                 'if not an "@" then on the last loop of the above
                 'loop our variable will be one longer than the 
                 'string length e.g. string length is 5 and
                 'above loop counter ends at 6, hence this test
                 'to see if anything is wrong with the e-mail address!
-                If lTemp > Len(txtEMail.Text) Then
+                If lAtPos > Len(txtEMail.Text) Then
                     MsgBox("You must enter a valid E-Mail Address! For example, someone@somecompany.com", MsgBoxStyle.Exclamation, "Order E-Mail")
                     txtEMail.Focus()
                 Else
@@ -310,8 +310,8 @@ Public Class frmEOrderForm
         Dim frm As frmOrderSent
         Dim iPrint As Long = 0
         Dim iResponse As Long = 0
-        Dim p As frmPrintForm
-        Dim iTempTest As Long = 0
+        Dim ofrmPrintForm As frmPrintForm
+        Dim iAtPos As Long = 0
 
         ' The country is checked before everything else, so a missing country is always the first
         ' message shown.
@@ -368,15 +368,15 @@ Public Class frmEOrderForm
             If Len(txtEMail.Text) > 0 Then
                 'Check for VALID E-Mail Address
                 'is there a @???
-                For iTempTest = 1 To Len(txtEMail.Text)
-                    If Mid(txtEMail.Text, iTempTest, 1) = "@" Then Exit For
-                Next iTempTest
+                For iAtPos = 1 To Len(txtEMail.Text)
+                    If Mid(txtEMail.Text, iAtPos, 1) = "@" Then Exit For
+                Next iAtPos
                 'if not an "@" then on the last loop of the above
                 'loop our variable will be one longer than the 
                 'string length e.g. string length is 5 and
                 'above loop counter ends at 6, hence this test
                 'to see if anything is wrong with the e-mail address!
-                If iTempTest = Len(txtEMail.Text) + 1 Then
+                If iAtPos = Len(txtEMail.Text) + 1 Then
                     ErrorMsg("You Must Enter A Valid E-Mail Address e.g. Someone@SomeOrganisation.com")
                     Exit Sub
                 End If
@@ -397,9 +397,9 @@ Public Class frmEOrderForm
         If iPrint = MsgBoxResult.Yes Then
             ' This must be the same path bCreateOrderText writes to.
             gl_sPrintFile = gl_sThisAppPath & "EOrder.txt"
-            p = New frmPrintForm
-            p.ShowDialog()
-            p.Dispose()
+            ofrmPrintForm = New frmPrintForm
+            ofrmPrintForm.ShowDialog()
+            ofrmPrintForm.Dispose()
         End If
 
         Try
@@ -408,9 +408,9 @@ Public Class frmEOrderForm
             ' submit during the wait.
             Me.TopMost = False
             Me.Enabled = False
-            Dim m As autoMailer = New autoMailer
+            Dim objMailer As autoMailer = New autoMailer
 
-            If m.beginMail("orders@vendor.example", "Ordering site licence(s) for Label Tasks 1.2", gl_sThisAppPath & "EOrder.txt", "") Then
+            If objMailer.beginMail("orders@vendor.example", "Ordering site licence(s) for Label Tasks 1.2", gl_sThisAppPath & "EOrder.txt", "") Then
                 WaitEvent(8000) 'VIA INTERNET WE NEED MORE TIME
                 frm = New frmOrderSent
                 frm.ShowDialog()
@@ -436,58 +436,58 @@ Public Class frmEOrderForm
     ''' </summary>
     Public Function bCreateOrderText() As Boolean
 
-        Dim m As Long
-        Dim sString As String
+        Dim lFileNum As Long
+        Dim sOrderFile As String
 
-        m = FreeFile()
+        lFileNum = FreeFile()
 
         ' gl_sThisAppPath is joined with no separator, so it must already end with one. The print
         ' step and the mail step open this same path.
-        sString = gl_sThisAppPath & "EOrder.txt"
+        sOrderFile = gl_sThisAppPath & "EOrder.txt"
 
         Try
 
-            FileOpen(m, sString, OpenMode.Output)
+            FileOpen(lFileNum, sOrderFile, OpenMode.Output)
 
-            PrintLine(m, "Label Tasks Order : Dated " & Today() & " - " & TimeOfDay())
-            PrintLine(m, "")
-            PrintLine(m, "")
-            PrintLine(m, "------------------------------------------------------")
-            PrintLine(m, "Quantity =      " & txtQuantity.Text)
-            PrintLine(m, "Cost     = EURO " & txtCost.Text)
-            PrintLine(m, "VAT (21%)= EURO " & txtVAT.Text)
-            PrintLine(m, "Total    = EURO " & txtTotal.Text)
-            PrintLine(m, "")
-            PrintLine(m, "Postal Details :")
-            PrintLine(m, "-------------------------------------------------------")
-            PrintLine(m, "Name        : " & txtName.Text)
-            PrintLine(m, "Company     : " & txtCompany.Text)
-            PrintLine(m, "Address     : " & txtAddress1.Text)
-            PrintLine(m, "            : " & txtAddress2.Text)
-            PrintLine(m, "City        : " & txtCity.Text)
-            PrintLine(m, "County      : " & txtCounty.Text)
-            PrintLine(m, "Post Code   : " & txtPostCode.Text)
-            PrintLine(m, "Country     : " & txtCountry.Text)
-            PrintLine(m, "Phone Number: " & txtPhone.Text)
-            PrintLine(m, "E-Mail      : " & txtEMail.Text)
+            PrintLine(lFileNum, "Label Tasks Order : Dated " & Today() & " - " & TimeOfDay())
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "------------------------------------------------------")
+            PrintLine(lFileNum, "Quantity =      " & txtQuantity.Text)
+            PrintLine(lFileNum, "Cost     = EURO " & txtCost.Text)
+            PrintLine(lFileNum, "VAT (21%)= EURO " & txtVAT.Text)
+            PrintLine(lFileNum, "Total    = EURO " & txtTotal.Text)
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "Postal Details :")
+            PrintLine(lFileNum, "-------------------------------------------------------")
+            PrintLine(lFileNum, "Name        : " & txtName.Text)
+            PrintLine(lFileNum, "Company     : " & txtCompany.Text)
+            PrintLine(lFileNum, "Address     : " & txtAddress1.Text)
+            PrintLine(lFileNum, "            : " & txtAddress2.Text)
+            PrintLine(lFileNum, "City        : " & txtCity.Text)
+            PrintLine(lFileNum, "County      : " & txtCounty.Text)
+            PrintLine(lFileNum, "Post Code   : " & txtPostCode.Text)
+            PrintLine(lFileNum, "Country     : " & txtCountry.Text)
+            PrintLine(lFileNum, "Phone Number: " & txtPhone.Text)
+            PrintLine(lFileNum, "E-Mail      : " & txtEMail.Text)
             ' Items.Item throws if nothing is selected. butt_OK_Click therefore makes sure both
             ' lists have a selection before calling here.
-            PrintLine(m, "Payment By  : " & optionPaymentMethod.Items.Item(optionPaymentMethod.SelectedIndex))
-            PrintLine(m, "PC Op.System: " & optionOpSys.Items.Item(optionOpSys.SelectedIndex))
-            PrintLine(m, "--------------------------------------------------------")
-            PrintLine(m, "")
-            PrintLine(m, "CalviRa : www.vendor.example")
-            PrintLine(m, "                           sales@vendor.example")
-            PrintLine(m, "")
-            PrintLine(m, "--------------------------------------------------------")
-            PrintLine(m, "")
-            PrintLine(m, "Please allow 28 days for delivary of registration key for Label Tasks")
-            PrintLine(m, "and installation CD where required.")
-            PrintLine(m, "")
-            PrintLine(m, "Copyright  2003, 2004, 2005, 2006, 2007, 2008, 2009 CalviRa")
-            PrintLine(m, "Production Serial Number : " & gl_sProductionSerialNumber)
+            PrintLine(lFileNum, "Payment By  : " & optionPaymentMethod.Items.Item(optionPaymentMethod.SelectedIndex))
+            PrintLine(lFileNum, "PC Op.System: " & optionOpSys.Items.Item(optionOpSys.SelectedIndex))
+            PrintLine(lFileNum, "--------------------------------------------------------")
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "CalviRa : www.vendor.example")
+            PrintLine(lFileNum, "                           sales@vendor.example")
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "--------------------------------------------------------")
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "Please allow 28 days for delivary of registration key for Label Tasks")
+            PrintLine(lFileNum, "and installation CD where required.")
+            PrintLine(lFileNum, "")
+            PrintLine(lFileNum, "Copyright  2003, 2004, 2005, 2006, 2007, 2008, 2009 CalviRa")
+            PrintLine(lFileNum, "Production Serial Number : " & gl_sProductionSerialNumber)
 
-            FileClose(m)
+            FileClose(lFileNum)
 
             ' Reset closes every file opened with FileOpen, not just this one.
             Reset()

@@ -50,7 +50,7 @@ Public Class frmFindLabel
 
         Dim i As Long
         Dim j As Long
-        Dim k As Long
+        Dim lResponse As Long
 
         Dim lBarcodeSearch As Boolean
         Dim lTextSearch As Boolean
@@ -78,8 +78,7 @@ Public Class frmFindLabel
         If Me.txtSearchText.Text = vbNullString And _
              Me.txtSearchBarcode.Text = vbNullString Then
 
-            ' 48 adds the exclamation icon.
-            k = MsgBox("You Must Supply one or more of the following : Description or Barcode!", 48 + MsgBoxStyle.OkOnly, "Label Tasks")
+            lResponse = MsgBox("You Must Supply one or more of the following : Description or Barcode!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Label Tasks")
 
             Exit Sub
         End If
@@ -226,15 +225,15 @@ Public Class frmFindLabel
             If j = gl_lMasterFileMax + 1 Then
                 If gl_lSearchFileMax >= 0 Then
 
-                    k = MsgBox("No More Matches Found!", 48 + MsgBoxStyle.OkOnly, "Label Tasks")
+                    lResponse = MsgBox("No More Matches Found!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Label Tasks")
                 Else
-                    k = MsgBox("No Match Found!", 48 + MsgBoxStyle.OkOnly, "Label Tasks")
+                    lResponse = MsgBox("No Match Found!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Label Tasks")
                 End If
                 Me.buttFindNext.Enabled = False
 
             End If
             If gl_lSearchFileMax < 0 Then
-                k = MsgBox("No Match Found For Information Entered!", 48 + MsgBoxStyle.OkOnly, "Label Tasks")
+                lResponse = MsgBox("No Match Found For Information Entered!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Label Tasks")
                 Me.buttFindNext.Enabled = False
 
                 Exit Sub
@@ -245,10 +244,8 @@ Public Class frmFindLabel
     End Sub
 
     Private Sub txtSearchText_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchText.KeyPress
-        Dim b As Integer
-        b = Asc(e.KeyChar)
         ' Enter (13) in the description box starts a search, the same as FIND.
-        If b = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             Call buttOKSearch_Click(Me, e)
         End If
     End Sub

@@ -156,11 +156,11 @@ Public Class frmListWindow
     Dim objLabelListEvents As New LabelListEventsManager
     Dim ll_Ctr As Long = 0
     Dim ll_iStart As Long = 0
-    Dim ll_lTmp As Long = 0
+    Dim ll_lEnd As Long = 0
 
     ll_Ctr = 0                    'overall counter variable used for all:
     ll_iStart = 0               'points to starting point for loop
-    ll_lTmp = 0               'until selects
+    ll_lEnd = 0               'until selects
     'find out which column is clicked on
 
     If e.X <= 36 Then
@@ -216,19 +216,19 @@ Public Class frmListWindow
           For ll_Ctr = ll_iStart To gl_lMasterFileMax
 
             If .IsSelected(ll_Ctr) Then
-              ll_lTmp = ll_Ctr
+              ll_lEnd = ll_Ctr
             End If
 
           Next ll_Ctr
 
           'unselect items after last selected item
-          If ll_lTmp < gl_lMasterFileMax And ll_lTmp >= 0 Then
-            For ll_Ctr = ll_lTmp + 1 To gl_lMasterFileMax
+          If ll_lEnd < gl_lMasterFileMax And ll_lEnd >= 0 Then
+            For ll_Ctr = ll_lEnd + 1 To gl_lMasterFileMax
               If .IsSelected(ll_Ctr) Then .UnSelect(ll_Ctr)
             Next ll_Ctr
           End If
 
-          .CurrentRowIndex = ll_lTmp
+          .CurrentRowIndex = ll_lEnd
 
         End With
 
@@ -492,7 +492,7 @@ Public Class frmListWindow
   Function SelectFirstSelectedRegion() As Boolean
 
     Dim ll_Ctr As Long = 0
-    Dim ll_lFinish As Long = 0
+    Dim ll_lStart As Long = 0
 
     Try
 
@@ -503,7 +503,7 @@ Public Class frmListWindow
           For ll_Ctr = 0 To gl_lMasterFileMax
 
             If .IsSelected(ll_Ctr) Then
-              ll_lFinish = ll_Ctr
+              ll_lStart = ll_Ctr
               Exit For
             End If
 
@@ -512,9 +512,9 @@ Public Class frmListWindow
         End If
 
         'scroll to first selected item if it is in the list
-        If ll_lFinish > 0 And ll_lFinish <= gl_lMasterFileMax Then
-          .Select(ll_lFinish)
-          .CurrentRowIndex = ll_lFinish
+        If ll_lStart > 0 And ll_lStart <= gl_lMasterFileMax Then
+          .Select(ll_lStart)
+          .CurrentRowIndex = ll_lStart
         End If
       End With
 

@@ -107,9 +107,9 @@ Public Class frmMerge
         Dim iDestCounter As Long
         Dim lDestRowCnt As Long
         Dim lBackupMasterFileRowCnt As Long
-        Dim lDuplicateRowCnt As Long
+        Dim lAppendedRowCnt As Long
         Dim objListEventsManager As LabelListEventsManager
-        Dim objObjLabelListEventsManager As LabelListEventsManager
+        Dim objLabelListEventsManager As LabelListEventsManager
         Dim objFileIO As FileIO
         Dim iCounter As Long
         Dim lLoadCounter As Long
@@ -119,8 +119,8 @@ Public Class frmMerge
         lBackupMasterFileRowCnt = 0
         lDestRowCnt = 0
         lDestinationRowCnt = 0
-        lDuplicateRowCnt = 0
-        objObjLabelListEventsManager = New LabelListEventsManager
+        lAppendedRowCnt = 0
+        objLabelListEventsManager = New LabelListEventsManager
 
         gl_bQuitMerge = False
 
@@ -144,7 +144,7 @@ Public Class frmMerge
                 objFileIO = New FileIO
 
                 'If the users has chosen whole file merge, let's trim all the files in the control object.
-                objObjLabelListEventsManager.bInvokeUndoActions()
+                objLabelListEventsManager.bInvokeUndoActions()
 
                 'Let's backup the existing array and label the orginal array
                 'for merge.
@@ -224,7 +224,7 @@ Public Class frmMerge
                 'Populate the destination array with matching values - unmerged values.
 
                 'Set the file row counter to zero:
-                lDuplicateRowCnt = 0
+                lAppendedRowCnt = 0
 
                 'Control of file loading errors also:
                 If gl_lMasterFileMax > -1 Then
@@ -278,10 +278,10 @@ Public Class frmMerge
                                                 ' Appended rows go after the original rows. With an
                                                 ' original max of 9, the first addition lands at row
                                                 ' 10 and the second at row 11.
-                                                pb_sBackupMasterFile(iDestCounter, (pb_lBackupMasterMax + lDuplicateRowCnt + 1)) = gl_sMasterFileArray(iDestCounter, lSourceRowCnt)
+                                                pb_sBackupMasterFile(iDestCounter, (pb_lBackupMasterMax + lAppendedRowCnt + 1)) = gl_sMasterFileArray(iDestCounter, lSourceRowCnt)
                                             Next iDestCounter
                                             'Increment the pointer:
-                                            lDuplicateRowCnt = lDuplicateRowCnt + 1
+                                            lAppendedRowCnt = lAppendedRowCnt + 1
                                             iSelection = 0
                                         ' Skip leaves the backup as it is. The row is still marked
                                         ' as a duplicate, so it is not appended below.
@@ -299,14 +299,14 @@ Public Class frmMerge
                                 For lSourceCounter = 0 To 12
                                     ' The same append slot as the Add answer, so appended rows
                                     ' stay contiguous whichever path adds them.
-                                    pb_sBackupMasterFile(lSourceCounter, (pb_lBackupMasterMax + lDuplicateRowCnt + 1)) = gl_sMasterFileArray(lSourceCounter, lSourceRowCnt)
+                                    pb_sBackupMasterFile(lSourceCounter, (pb_lBackupMasterMax + lAppendedRowCnt + 1)) = gl_sMasterFileArray(lSourceCounter, lSourceRowCnt)
                                 Next lSourceCounter
-                                lDuplicateRowCnt = lDuplicateRowCnt + 1
+                                lAppendedRowCnt = lAppendedRowCnt + 1
                             ElseIf optAllItems.Checked = True Then
                                 For lSourceCounter = 0 To 12
-                                    pb_sBackupMasterFile(lSourceCounter, (pb_lBackupMasterMax + lDuplicateRowCnt + 1)) = gl_sMasterFileArray(lSourceCounter, lSourceRowCnt)
+                                    pb_sBackupMasterFile(lSourceCounter, (pb_lBackupMasterMax + lAppendedRowCnt + 1)) = gl_sMasterFileArray(lSourceCounter, lSourceRowCnt)
                                 Next lSourceCounter
-                                lDuplicateRowCnt = lDuplicateRowCnt + 1
+                                lAppendedRowCnt = lAppendedRowCnt + 1
                             End If
                         End If
 
@@ -331,7 +331,7 @@ Public Class frmMerge
                 End If
 
                 'Move the backup array data and appended data back into the main array:
-                For lSourceRowCnt = 0 To pb_lBackupMasterMax + lDuplicateRowCnt
+                For lSourceRowCnt = 0 To pb_lBackupMasterMax + lAppendedRowCnt
                     For lBackupMasterFileRowCnt = 0 To 12
                         gl_sMasterFileArray(lBackupMasterFileRowCnt, lSourceRowCnt) = pb_sBackupMasterFile(lBackupMasterFileRowCnt, lSourceRowCnt)
                     Next lBackupMasterFileRowCnt
@@ -342,7 +342,7 @@ Public Class frmMerge
 
                 'Update the flags to indicate that there is a max 
                 'limit to the array:
-                gl_lMasterFileMax = (pb_lBackupMasterMax + lDuplicateRowCnt)
+                gl_lMasterFileMax = (pb_lBackupMasterMax + lAppendedRowCnt)
                 buttNext.Enabled = True
                 buttNext.Text = "Merge"
                 buttCancel.Enabled = True
