@@ -1,9 +1,6 @@
 Option Strict On
 Option Explicit On 
 
-Imports Microsoft.Win32
-Imports System.Threading
-
 Public Class frmAboutForm
     Inherits System.Windows.Forms.Form
 

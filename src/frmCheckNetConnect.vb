@@ -18,7 +18,7 @@ Public Class frmCheckNetConnect
         Me.Close()
     End Sub
 
-    Private Sub frmPressSend_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCheckNetConnect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Hiding, repainting and running DoEvents lets pending paint messages finish before the
         ' form is shown.
         Me.Hide()

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports System.Messaging
 
 Public Class frmGetUserDetails
     Inherits System.Windows.Forms.Form

@@ -15,10 +15,6 @@ Public Class frmHelpIntro
 
 #End Region
 
-    ''' <summary>
-    ''' DoEvents lets queued window messages run while the form is hidden, and Update repaints it
-    ''' before Show.
-    ''' </summary>
     Private Sub frmHelpIntro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Hide()
         Application.DoEvents()

@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
-
 Partial Public Class frmLabelPaperSelection
     Inherits System.Windows.Forms.Form
 
@@ -62,19 +60,14 @@ Partial Public Class frmLabelPaperSelection
 	Private Sub buttOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles buttOK.Click
 
 		Dim i As Integer
-		Dim iStart As Integer
-        Dim gl_sThisAppPath As String = Nothing
+		Dim iOption As Integer
+        Dim sLabelStylePath As String = Nothing
         Dim sPrintQuantity As String = Nothing
-        Dim gl_sDateTime As String = Nothing
-        Dim sPrintDoc As String = Nothing
-
-        sPrintDoc = Nothing
-        gl_sDateTime = Nothing
 
         Application.DoEvents()
 
         'get app path. this is 'x:\folder\Build\'
-        gl_sThisAppPath = MainModule.gl_sThisAppPath & "LabelStyle"
+        sLabelStylePath = MainModule.gl_sThisAppPath & "LabelStyle"
 
         'display message to choose quantity first
         sPrintQuantity = InputBox("Enter number of pages to print", "Print Quantity", "1")
@@ -94,10 +87,10 @@ Partial Public Class frmLabelPaperSelection
         Try
 
             'loop around to spool all files
-            For iStart = 0 To 4
+            For iOption = 0 To 4
 
                 'check which option if any is selected
-                If SelectOption(iStart).Checked = True Then
+                If SelectOption(iOption).Checked = True Then
 
                     'print label paper using word
                     Try
@@ -108,7 +101,7 @@ Partial Public Class frmLabelPaperSelection
                             Dim doc As New PrintDocument()
                             ' Str(3) gives " 3" with a leading space, so Right keeps "3": for
                             ' example x:\folder\Build\LabelStyle3.doc.
-                            doc.SpoolToPrinter(gl_sThisAppPath & Microsoft.VisualBasic.Right(Str(iStart), 1) & ".doc", 2, Me)
+                            doc.SpoolToPrinter(sLabelStylePath & Microsoft.VisualBasic.Right(Str(iOption), 1) & ".doc", 2, Me)
                         Next
 
                     Catch e As Exception
@@ -119,7 +112,7 @@ Partial Public Class frmLabelPaperSelection
 
                 End If
 
-            Next iStart
+            Next iOption
 
         Catch e As Exception
             MsgBox("Unable to print label styles, please try again later!", MsgBoxStyle.ApplicationModal + Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "Printing Label Styles")

@@ -41,7 +41,6 @@ Public Class frmLabelTypePrint
                 optArray(lCount).Visible = True
                 optArray(lCount).Checked = True
                 labArray(lCount).Visible = True
-                ' Str gives a leading space, so 250 shows as " 250  Labels".
                 labArray(lCount).Text = Str(gl_lLabelTypeCounter(lCount)) & "  Labels"
             End If
         Next lCount

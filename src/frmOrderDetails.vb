@@ -18,7 +18,6 @@ Public Class frmOrderDetails
     ''' </summary>
     Private Sub frmOrderDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sOrderDetailsFile As String = Nothing
-        Dim lFreeFile As Integer = 0
         Me.Hide()
         sOrderDetailsFile = [gl_sThisAppPath] & "OrderDetails.rtf"
         If [bFileExists](sOrderDetailsFile) Then

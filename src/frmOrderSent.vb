@@ -19,7 +19,7 @@ Public Class frmOrderSent
     ''' <summary>
     ''' Hidden, repainted and shown again so the dialog is fully drawn before it waits for OK.
     ''' </summary>
-    Private Sub frmPressSend_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOrderSent_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Hide()
         Me.Update()
         Application.DoEvents()

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Drawing.Printing
 
 Public Class frmPrintForm
 

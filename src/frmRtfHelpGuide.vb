@@ -29,7 +29,7 @@ Public Class frmRtfHelpGuide
 
     End Sub
 
-    Private Sub frmImportHelpGuide_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRtfHelpGuide_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Purpose: loads the help RTF file for the current context into the rich text box.
 
         'Inputs:    None
