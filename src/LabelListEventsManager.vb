@@ -336,7 +336,7 @@ Public Class LabelListEventsManager
 
                             ' Rows selected in the grid are the ones being deleted; all other rows
                             ' are copied across.
-                            If .SelectedLabelsGrid.IsSelected((iRecord)) = False Then
+                            If .SelectedLabelsGrid.IsSelected(iRecord) = False Then
 
                                 iLastKeptRecord = iLastKeptRecord + 1  '--> basically counts rows
 

@@ -67,7 +67,7 @@ Module MainModule
     Public gl_bChangesMade As Boolean = False
 
     ' ------ Application business rules Constants -------
-    Public gl_iListWindowContext As Long = 0  '0 - normal; 1 - find; 2- preview
+    Public gl_iListWindowContext As Long = 0  '0 - normal; 1 - preview; 2 - merge
     Public gl_iMergeContext As Long = 2   ' Merge processing mode rather than DB maintenance
     Public gl_iPreviewContext As Long = 1
     ' ------ Application business rules Public -------
@@ -690,13 +690,13 @@ Module MainModule
     End Function
 
     Public Function sGetAppPath() As String
-        Dim Location As [String]
+        Dim Location As String
         Dim lChar As Long
         Dim lLast As Long
         ' Keeps everything up to and including the last backslash or slash, so the returned folder always
         ' ends in "\" (or "/") and callers append file names directly. For example,
         ' "C:\Apps\LT\LabelTasks.exe" gives "C:\Apps\LT\".
-        Location = [Assembly].GetExecutingAssembly().Location
+        Location = Assembly.GetExecutingAssembly().Location
         For lChar = 1 To Len(Location)
             If Mid(Location, lChar, 1) = "\" Or Mid(Location, lChar, 1) = "/" Then
                 lLast = lChar

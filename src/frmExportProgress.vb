@@ -168,7 +168,7 @@ Public Class frmExportProgress
             Reset()
 
             'The export has ended
-            lIOError = MsgBox("Export Completed Successfully!", 64, "Export File.")
+            lIOError = MsgBox("Export Completed Successfully!", MsgBoxStyle.Information, "Export File.")
 
             Return True
         Catch excError As Exception

@@ -169,7 +169,7 @@ Public Class frmImport
             ' Eleven columns need at least ten commas outside quotes. After this, lMaxOffset holds
             ' the number of columns beyond the eleventh, e.g. 13 commas gives 3.
             If lMaxOffset < 10 Then
-                MsgBox("CSV File not in correct style, please see Import Help in the Help menu of Label Tasks.", 16, "CSV Import Style Incorrect")
+                MsgBox("CSV File not in correct style, please see Import Help in the Help menu of Label Tasks.", MsgBoxStyle.Critical, "CSV Import Style Incorrect")
                 FileClose(lErrorFileNo)
                 Return False
             Else
@@ -239,9 +239,9 @@ Public Class frmImport
 
                 Catch e1 As Exception
                     If gl_lMasterFileMax = 0 Then
-                        MsgBox("Not enough memory to import a file with " & Str(lRecs) & " records in it!", 16, "Memory Full")
+                        MsgBox("Not enough memory to import a file with " & Str(lRecs) & " records in it!", MsgBoxStyle.Critical, "Memory Full")
                     Else
-                        MsgBox("Not enough memory to import a file with " & Str(lRecs) & " records in it, close the currently open file and try importing again.", 16, "Memory Full")
+                        MsgBox("Not enough memory to import a file with " & Str(lRecs) & " records in it, close the currently open file and try importing again.", MsgBoxStyle.Critical, "Memory Full")
                     End If
                     FileClose()
                     Return False
@@ -468,9 +468,9 @@ Public Class frmImport
                 Catch e1 As Exception
 
                 End Try
-                lReplyError = MsgBox("Import Completed Successfully!", 64, "Import File.")
+                lReplyError = MsgBox("Import Completed Successfully!", MsgBoxStyle.Information, "Import File.")
             Else
-                lReplyError = MsgBox("There were some problems found whilst doing the import, and not all of the information could be imported, do you want to see the list of this data?", 4, "Import Problems")
+                lReplyError = MsgBox("There were some problems found whilst doing the import, and not all of the information could be imported, do you want to see the list of this data?", MsgBoxStyle.YesNo, "Import Problems")
                 If lReplyError = MsgBoxResult.Yes Then
                     Try
 
@@ -479,7 +479,7 @@ Public Class frmImport
                         System.Diagnostics.Process.Start(gl_sThisAppPath & "ImportError.txt")
 
                     Catch e1 As Exception
-                        MsgBox("Unable to display Import Problems", 48, "Cannot display Error Information")
+                        MsgBox("Unable to display Import Problems", MsgBoxStyle.Exclamation, "Cannot display Error Information")
                     End Try
                 End If
             End If
@@ -490,7 +490,7 @@ Public Class frmImport
         Catch e1 As Exception
             ' Closes the import file and the problem file, so a later import can open them.
             Reset()
-            MsgBox("Unable to successfully import information!", 48, "Unsuccessful Import")
+            MsgBox("Unable to successfully import information!", MsgBoxStyle.Exclamation, "Unsuccessful Import")
             MsgBox(e1.Message)
             Return False
         End Try

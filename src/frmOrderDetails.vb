@@ -19,17 +19,17 @@ Public Class frmOrderDetails
     Private Sub frmOrderDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sOrderDetailsFile As String = Nothing
         Me.Hide()
-        sOrderDetailsFile = [gl_sThisAppPath] & "OrderDetails.rtf"
-        If [bFileExists](sOrderDetailsFile) Then
+        sOrderDetailsFile = gl_sThisAppPath & "OrderDetails.rtf"
+        If bFileExists(sOrderDetailsFile) Then
             Try
                 rtfOrderDetailsTextBox.LoadFile(sOrderDetailsFile)
             Catch ex As Exception
-                [MsgBox]("Could not access Order document, please try again later!", [MsgBoxStyle].Exclamation, "Order Document")
+                MsgBox("Could not access Order document, please try again later!", MsgBoxStyle.Exclamation, "Order Document")
                 Me.Close()
                 Exit Sub
             End Try
         Else
-            [MsgBox]("Could not locate File : OrderDetails.rtf, we strongly suggest that you reinstall Label Tasks evaluation software.", [MsgBoxStyle].Critical, "Label Tasks")
+            MsgBox("Could not locate File : OrderDetails.rtf, we strongly suggest that you reinstall Label Tasks evaluation software.", MsgBoxStyle.Critical, "Label Tasks")
             Me.Close()
             Exit Sub
         End If
@@ -43,25 +43,25 @@ Public Class frmOrderDetails
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' frmPrintForm prints whatever file gl_sPrintFile names, and this .tmp name makes it print
         ' portrait, so it must be set before that dialog opens.
-        gl_sPrintFile = [gl_sThisAppPath] & "OrderForm.tmp"
+        gl_sPrintFile = gl_sThisAppPath & "OrderForm.tmp"
         Dim lFileNum As Integer
-        Dim sOrderFormTextFile As String = [gl_sThisAppPath] & "OrderForm.txt"
+        Dim sOrderFormTextFile As String = gl_sThisAppPath & "OrderForm.txt"
         Try
-            If Not [bFileExists](sOrderFormTextFile) Then
-                [MsgBox]("Could not access Order Form File, we strongly suggest that you reinstall Label Tasks evaluation software.", [MsgBoxStyle].Critical, "Label Tasks")
+            If Not bFileExists(sOrderFormTextFile) Then
+                MsgBox("Could not access Order Form File, we strongly suggest that you reinstall Label Tasks evaluation software.", MsgBoxStyle.Critical, "Label Tasks")
                 Exit Sub
             Else
                 ' The serial number is appended to this copy, so OrderForm.txt stays unchanged for
                 ' the next print.
-                FileSystem.FileCopy((sOrderFormTextFile), [gl_sPrintFile])
+                FileSystem.FileCopy(sOrderFormTextFile, gl_sPrintFile)
                 WaitEvent(2000)
-                If Not [bFileExists](gl_sPrintFile) Then
-                    [MsgBox]("Could not print Order Form, please try again later!", [MsgBoxStyle].Critical, "Label Tasks")
+                If Not bFileExists(gl_sPrintFile) Then
+                    MsgBox("Could not print Order Form, please try again later!", MsgBoxStyle.Critical, "Label Tasks")
                     Exit Sub
                 End If
                 lFileNum = FreeFile()
-                FileOpen(lFileNum, [gl_sPrintFile], OpenMode.Append)
-                PrintLine((lFileNum), " - Production Serial # " + [gl_sProductionSerialNumber])
+                FileOpen(lFileNum, gl_sPrintFile, OpenMode.Append)
+                PrintLine(lFileNum, " - Production Serial # " + gl_sProductionSerialNumber)
                 FileClose(lFileNum)
                 Dim prnForm As New frmPrintForm
                 ' Printing runs from the dialog's Load, so the copy is deleted only after the user
@@ -69,15 +69,15 @@ Public Class frmOrderDetails
                 prnForm.ShowDialog()
                 prnForm.Dispose()
                 Try
-                    If [bFileExists](gl_sPrintFile) Then
-                        Kill([gl_sPrintFile])
+                    If bFileExists(gl_sPrintFile) Then
+                        Kill(gl_sPrintFile)
                     End If
                 Catch ex As Exception
                     'possibly windows XP process is still locking print file
                 End Try
             End If
         Catch ex As Exception
-            [MsgBox]("Could not print order form, please try again later!", [MsgBoxStyle].Exclamation, "Printing Order Form")
+            MsgBox("Could not print order form, please try again later!", MsgBoxStyle.Exclamation, "Printing Order Form")
         End Try
     End Sub
 
@@ -96,8 +96,8 @@ Public Class frmOrderDetails
         sendeForm.ShowDialog()
         sendeForm.Dispose()
         Try
-            If [bFileExists]([gl_sPrintFile]) Then
-                Kill([gl_sPrintFile])
+            If bFileExists(gl_sPrintFile) Then
+                Kill(gl_sPrintFile)
             End If
         Catch ex As Exception
             'possibley windows XP process is still locking print file

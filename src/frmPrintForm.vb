@@ -34,12 +34,12 @@ Public Class frmPrintForm
     ''' </summary>
     Private Sub Print()
         Try
-            streamToPrint = New StreamReader([gl_sPrintFile])
+            streamToPrint = New StreamReader(gl_sPrintFile)
             Try
                 printFont = New Font("Lucida Console", 8)
                 Dim pd As New System.Drawing.Printing.PrintDocument
                 AddHandler pd.PrintPage, AddressOf Me.pd_PrintPage
-                If ([gl_sPrintFile] = [gl_sThisAppPath] & "OrderForm.tmp") Or ([gl_sPrintFile] = [gl_sThisAppPath] & "EOrder.txt") Then
+                If (gl_sPrintFile = gl_sThisAppPath & "OrderForm.tmp") Or (gl_sPrintFile = gl_sThisAppPath & "EOrder.txt") Then
                     pd.DefaultPageSettings.Landscape = False
                 Else
                     pd.DefaultPageSettings.Landscape = True
