@@ -35,7 +35,7 @@ Public Class CreateLabelFile
 
         iFileNum = FreeFile()
         FileOpen(iFileNum, gl_sThisAppPath & "LabelFile.tmp", OpenMode.Output)
-        PrintLine(iFileNum, "Template=" & gl_sThisAppPath & "ltemplate" & CStr(lType) & ".ini")
+        PrintLine(iFileNum, "Template=" & gl_sThisAppPath & "ltemplate" & lType & ".ini")
         For lRecord = 0 To gl_lPrintListMax
             sLine = "Label=" & gl_sPrintListArray(0, lRecord)
             For lField = 1 To 12

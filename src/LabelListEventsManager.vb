@@ -116,7 +116,7 @@ Public Class LabelListEventsManager
                                 .objListTable.Rows.Add(.objListRow)
                                 ' The i > 0 guard avoids dividing by zero when there is one record
                                 ' (max 0). With max 4, row 2 sets the bar to 50.
-                                If i > 0 Then .ListProgressBar.Value = (((CDbl(i)) / (CDbl(gl_lMasterFileMax))) * 100)
+                                If i > 0 Then .ListProgressBar.Value = ((i / gl_lMasterFileMax) * 100)
                             Next i
                             gl_bListEmpty = False
                             ' This value becomes CurrentRowIndex below, so an index outside the

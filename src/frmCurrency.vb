@@ -42,7 +42,7 @@ Public Class frmCurrency
             ' Each template is read whole, its CurrencyPrefixSymbol= line replaced, and written
             ' back; sGetCurrencySymbol reads the character after the "=".
             For iTemplate = 1 To 4
-                sFilePath = gl_sThisAppPath & "ltemplate" & CStr(iTemplate) & ".ini"
+                sFilePath = gl_sThisAppPath & "ltemplate" & iTemplate & ".ini"
                 lLineMax = -1
                 ReDim sFileLines(0)
                 iFileCode = FreeFile()
