@@ -343,9 +343,7 @@ Partial Public Class frmLabelTasks
                 objListEvent.UpdateSummaryPanel(Me)
                 butt_Add.Enabled = True
                 ' txtPackSize comes next while it is shown; otherwise focus goes to ComboType.
-                If mnuOptionsUnitPricing.Checked And mnuOptionsPackSize.Checked Then
-                    txtPackSize.Focus()
-                ElseIf mnuOptionsPackSize.Checked Then
+                If mnuOptionsPackSize.Checked Then
                     txtPackSize.Focus()
                 Else 'Next box is the label type
                     ' line required to see default ComboType values it if does not become focused.

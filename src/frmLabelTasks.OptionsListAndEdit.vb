@@ -532,10 +532,8 @@ Partial Public Class frmLabelTasks
             butt_FindLabel.Enabled = False 'use for preventing locking during full control
             frmFind.ShowDialog()
             butt_FindLabel.Enabled = True 'use for preventing locking during full control
-            frmFind.Dispose()
-        Else
-            frmFind.Dispose()
         End If
+        frmFind.Dispose()
     End Sub
 
     Private Sub mnuToolsPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
